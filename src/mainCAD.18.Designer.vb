@@ -1,0 +1,54 @@
+Partial Class maincad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents Text内壁仕上重量21 As System.Windows.Forms.TextBox
+    Friend WithEvents Text内壁開口率2 As System.Windows.Forms.TextBox
+    Friend WithEvents Text内壁長2 As System.Windows.Forms.TextBox
+    Friend WithEvents Button内壁重量計算2 As System.Windows.Forms.Button
+    Friend WithEvents Button内壁面積計算2 As System.Windows.Forms.Button
+    Friend WithEvents Text内壁重量2 As System.Windows.Forms.TextBox
+    Friend WithEvents Text内壁面積2 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox42 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio内壁仕上22 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio内壁仕上21 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents Group外壁重量2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Text外壁採用重量2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents Text外壁仕上重量23 As System.Windows.Forms.TextBox
+    Friend WithEvents Text外壁仕上重量22 As System.Windows.Forms.TextBox
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents Text外壁仕上重量21 As System.Windows.Forms.TextBox
+    Friend WithEvents Text外壁開口率2 As System.Windows.Forms.TextBox
+    Friend WithEvents Text外壁長2 As System.Windows.Forms.TextBox
+    Friend WithEvents Button外壁重量計算2 As System.Windows.Forms.Button
+    Friend WithEvents Button外壁面積計算2 As System.Windows.Forms.Button
+    Friend WithEvents Text外壁重量2 As System.Windows.Forms.TextBox
+    Friend WithEvents Text外壁面積2 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox40 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio外壁仕上23 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio外壁仕上22 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio外壁仕上21 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents Label104 As System.Windows.Forms.Label
+    Friend WithEvents Button小屋裏面積計算2 As System.Windows.Forms.Button
+    Friend WithEvents Label163 As System.Windows.Forms.Label
+    Friend WithEvents Button小屋裏面積計算1 As System.Windows.Forms.Button
+    Friend WithEvents Radio軒の出20 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio軒の出10 As System.Windows.Forms.RadioButton
+    Friend WithEvents Group内壁重量3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Text内壁採用重量3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label188 As System.Windows.Forms.Label
+    Friend WithEvents Label189 As System.Windows.Forms.Label
+    Friend WithEvents Label190 As System.Windows.Forms.Label
+    Friend WithEvents Label191 As System.Windows.Forms.Label
+    Friend WithEvents Label192 As System.Windows.Forms.Label
+    Friend WithEvents Text内壁仕上重量33 As System.Windows.Forms.TextBox
+    Friend WithEvents Text内壁仕上重量32 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class maincad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label148 As System.Windows.Forms.Label
+    Friend WithEvents Label149 As System.Windows.Forms.Label
+    Friend WithEvents Label150 As System.Windows.Forms.Label
+    Friend WithEvents Text床仕上重量13 As System.Windows.Forms.TextBox
+    Friend WithEvents Text床仕上重量12 As System.Windows.Forms.TextBox
+    Friend WithEvents Text床仕上重量11 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox38 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio床仕上12 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio床仕上11 As System.Windows.Forms.RadioButton
+    Friend WithEvents Groupバルコニー重量2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label158 As System.Windows.Forms.Label
+    Friend WithEvents Textバル採用重量2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label159 As System.Windows.Forms.Label
+    Friend WithEvents Label160 As System.Windows.Forms.Label
+    Friend WithEvents Textバル積載2 As System.Windows.Forms.TextBox
+    Friend WithEvents Textバル荷重2 As System.Windows.Forms.TextBox
+    Friend WithEvents Buttonバル床重量計算2 As System.Windows.Forms.Button
+    Friend WithEvents Buttonバル床面積計算2 As System.Windows.Forms.Button
+    Friend WithEvents Textバル重量2 As System.Windows.Forms.TextBox
+    Friend WithEvents Textバル面積2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label161 As System.Windows.Forms.Label
+    Friend WithEvents Label162 As System.Windows.Forms.Label
+    Friend WithEvents Group床重量2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox44 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio床仕上22 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio床仕上21 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label151 As System.Windows.Forms.Label
+    Friend WithEvents Label152 As System.Windows.Forms.Label
+    Friend WithEvents Label153 As System.Windows.Forms.Label
+    Friend WithEvents Text床仕上重量23 As System.Windows.Forms.TextBox
+    Friend WithEvents Text床仕上重量22 As System.Windows.Forms.TextBox
+    Friend WithEvents Text床仕上重量21 As System.Windows.Forms.TextBox
+    Friend WithEvents Label154 As System.Windows.Forms.Label
+    Friend WithEvents Text床採用重量2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label155 As System.Windows.Forms.Label
+    Friend WithEvents Text床積載荷重2 As System.Windows.Forms.TextBox
+    Friend WithEvents Button床重量計算2 As System.Windows.Forms.Button
+    Friend WithEvents Button床面積計算2 As System.Windows.Forms.Button
+    Friend WithEvents Text床重量2 As System.Windows.Forms.TextBox
+    Friend WithEvents Text床面積2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label156 As System.Windows.Forms.Label
+    Friend WithEvents Label157 As System.Windows.Forms.Label
+    Friend WithEvents Group内壁重量2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Text内壁採用重量2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label105 As System.Windows.Forms.Label
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents Label107 As System.Windows.Forms.Label
+    Friend WithEvents Label108 As System.Windows.Forms.Label
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+    Friend WithEvents Text内壁仕上重量23 As System.Windows.Forms.TextBox
+    Friend WithEvents Text内壁仕上重量22 As System.Windows.Forms.TextBox
+End Class

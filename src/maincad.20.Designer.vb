@@ -1,0 +1,54 @@
+Partial Class maincad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Text屋根採用重量3 As System.Windows.Forms.TextBox
+    Friend WithEvents Text屋根仕上重量31 As System.Windows.Forms.TextBox
+    Friend WithEvents Text屋根勾配係数3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label169 As System.Windows.Forms.Label
+    Friend WithEvents Label170 As System.Windows.Forms.Label
+    Friend WithEvents Label171 As System.Windows.Forms.Label
+    Friend WithEvents Label172 As System.Windows.Forms.Label
+    Friend WithEvents Text屋根仕上重量33 As System.Windows.Forms.TextBox
+    Friend WithEvents Text屋根仕上重量32 As System.Windows.Forms.TextBox
+    Friend WithEvents Label173 As System.Windows.Forms.Label
+    Friend WithEvents Label174 As System.Windows.Forms.Label
+    Friend WithEvents Label175 As System.Windows.Forms.Label
+    Friend WithEvents Label176 As System.Windows.Forms.Label
+    Friend WithEvents Text軒の出係数3 As System.Windows.Forms.TextBox
+    Friend WithEvents Text屋根単位重量3 As System.Windows.Forms.TextBox
+    Friend WithEvents Button屋根単位重量計算3 As System.Windows.Forms.Button
+    Friend WithEvents Button屋根重量計算3 As System.Windows.Forms.Button
+    Friend WithEvents Button屋根面積計算3 As System.Windows.Forms.Button
+    Friend WithEvents Text屋根重量3 As System.Windows.Forms.TextBox
+    Friend WithEvents Text屋根面積3 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox41 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio屋根勾配34 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根勾配33 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根勾配32 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根勾配31 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox43 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio軒の出30 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio軒の出34 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio軒の出33 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio軒の出32 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio軒の出31 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox45 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio屋根仕上34 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根仕上33 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根仕上32 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根仕上31 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label177 As System.Windows.Forms.Label
+    Friend WithEvents Label178 As System.Windows.Forms.Label
+    Friend WithEvents Button内壁長計算1 As System.Windows.Forms.Button
+    Friend WithEvents Button外壁長計算1 As System.Windows.Forms.Button
+    Friend WithEvents Button内壁長計算3 As System.Windows.Forms.Button
+    Friend WithEvents Button外壁長計算3 As System.Windows.Forms.Button
+    Friend WithEvents Button内壁長計算2 As System.Windows.Forms.Button
+    Friend WithEvents Button外壁長計算2 As System.Windows.Forms.Button
+    Friend WithEvents 床面積ライン全削除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 床面積ライン削除表示階ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 床面積ライン削除全階ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 壁長さライン全削除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 壁長さライン削除表示階ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 壁長さライン削除全階ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

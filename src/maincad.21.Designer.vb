@@ -1,0 +1,54 @@
+Partial Class maincad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 詳細建物重量デフォルト読込ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Group床重量3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox46 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio床仕上32 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio床仕上31 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label197 As System.Windows.Forms.Label
+    Friend WithEvents Label198 As System.Windows.Forms.Label
+    Friend WithEvents Label199 As System.Windows.Forms.Label
+    Friend WithEvents Label200 As System.Windows.Forms.Label
+    Friend WithEvents Text床仕上重量33 As System.Windows.Forms.TextBox
+    Friend WithEvents Text床仕上重量32 As System.Windows.Forms.TextBox
+    Friend WithEvents Text床仕上重量31 As System.Windows.Forms.TextBox
+    Friend WithEvents Label201 As System.Windows.Forms.Label
+    Friend WithEvents Text床採用重量3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label202 As System.Windows.Forms.Label
+    Friend WithEvents Text床積載荷重3 As System.Windows.Forms.TextBox
+    Friend WithEvents Button床重量計算3 As System.Windows.Forms.Button
+    Friend WithEvents Button床面積計算3 As System.Windows.Forms.Button
+    Friend WithEvents Text床重量3 As System.Windows.Forms.TextBox
+    Friend WithEvents Text床面積3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label203 As System.Windows.Forms.Label
+    Friend WithEvents Label204 As System.Windows.Forms.Label
+    Friend WithEvents Text内壁開口面積1 As System.Windows.Forms.TextBox
+    Friend WithEvents Button内壁開口計算1 As System.Windows.Forms.Button
+    Friend WithEvents Check内壁開口面積率1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Text外壁開口面積1 As System.Windows.Forms.TextBox
+    Friend WithEvents Button外壁開口計算1 As System.Windows.Forms.Button
+    Friend WithEvents Check外壁開口面積率1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Text内壁開口面積3 As System.Windows.Forms.TextBox
+    Friend WithEvents Button内壁開口計算3 As System.Windows.Forms.Button
+    Friend WithEvents Check内壁開口面積率3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Text外壁開口面積3 As System.Windows.Forms.TextBox
+    Friend WithEvents Button外壁開口計算3 As System.Windows.Forms.Button
+    Friend WithEvents Check外壁開口面積率3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Text内壁開口面積2 As System.Windows.Forms.TextBox
+    Friend WithEvents Button内壁開口計算2 As System.Windows.Forms.Button
+    Friend WithEvents Check内壁開口面積率2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Text外壁開口面積2 As System.Windows.Forms.TextBox
+    Friend WithEvents Button外壁開口計算2 As System.Windows.Forms.Button
+    Friend WithEvents Check外壁開口面積率2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents 詳細建物重量から各階重量ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Combo土台横架材パラＩＤ As System.Windows.Forms.ComboBox
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents 免責ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBox31 As System.Windows.Forms.GroupBox
+    Friend WithEvents Combo制震壁パラＩＤ As System.Windows.Forms.ComboBox
+    Friend WithEvents 制震壁全削除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,49 @@
+Partial Class maincad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 制震壁削除表示階ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 制震壁削除全階ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents Radio床仕上30 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio内壁仕上30 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio外壁仕上30 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根勾配30 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根仕上30 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio床仕上20 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio内壁仕上20 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio外壁仕上20 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根勾配20 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根仕上20 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio床仕上10 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio内壁仕上10 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio外壁仕上10 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根勾配10 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio屋根仕上10 As System.Windows.Forms.RadioButton
+    Friend WithEvents Button地耐力登録7 As System.Windows.Forms.Button
+    Friend WithEvents Button地耐力登録6 As System.Windows.Forms.Button
+    Friend WithEvents Button地耐力登録5 As System.Windows.Forms.Button
+    Friend WithEvents Button地耐力登録4 As System.Windows.Forms.Button
+    Friend WithEvents Button地耐力登録3 As System.Windows.Forms.Button
+    Friend WithEvents Button地耐力登録2 As System.Windows.Forms.Button
+    Friend WithEvents 詳細建物重量環境設定削除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 読込履歴ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴01ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴02ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴03ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴04ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴05ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴06ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴07ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴08ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴09ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴10ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴11ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴12ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴13ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴14ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴15ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴16ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 読込履歴17ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 読込履歴18ToolStripMenuItem As ToolStripMenuItem
+End Class

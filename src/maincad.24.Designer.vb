@@ -1,0 +1,3 @@
+Partial Class maincad
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,5 @@
+Partial Public Class maincad
+    Inherits System.Windows.Forms.Form
+
+
+End Class

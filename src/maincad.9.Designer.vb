@@ -1,0 +1,56 @@
+Partial Class maincad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButton床面積 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton筋違い As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton制震壁入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁長 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton部屋線消去 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁２入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton床２入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton梁入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton柱入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁３入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁１入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton床１入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButton特殊H As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton特殊G As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton特殊F As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton特殊E As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton特殊D As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton特殊C As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton特殊B As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton特殊A As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton筋かい As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton数値入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton基準点 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton耐壁線 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton火打 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton多角入力 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton多角入力4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton内壁ライン As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton外壁ライン As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton多角入力3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton多角入力2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton出隅柱 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton多角入力1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton通し柱 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonＹ方向 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonＸ方向 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton梁配置 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton単柱 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton平行複写 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁10 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁09 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁08 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁07 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁06 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁05 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁04 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton壁03 As System.Windows.Forms.RadioButton
+End Class
