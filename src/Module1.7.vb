@@ -1,8 +1,5 @@
 Partial Module Module1
 
-    Public Kabe1Data As Object(,)
-    Public Kabe2Data As Object(,)
-    Public Kabe3Data As Object(,)
 
     Sub 壁３属性編集()
         Dim ii As Integer = 0

@@ -3,13 +3,8 @@ Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 Partial Module Module1
 #Region "概決定"
 
-Public HashiraData As Object(,)
-Public YukaData As Object(,)
-Public SujikaiData As Object(,)
 
 ''''缺込ＣＯＭ対応による追加''''''''''''''
-Public Yuka2Data As Object(,)
-Public SeisinData As Object(,)
 
 Public Sub 床属性編集()
         Dim i As Integer
