@@ -119,7 +119,7 @@ Partial Public Class maincad
 
     Private Sub maincad_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
 
-        If wallstatFormChk = True Then HelpForm.BringToFront() : Exit Sub
+        If wallstatFormChk = True Then wallstatHP.BringToFront() : Exit Sub
 
         ' While one of these windows is open, it is brought forward and the redraw is skipped.
         If HelpFormChk = True Then HelpForm.BringToFront() : Exit Sub

@@ -569,7 +569,7 @@ err_GoTo:
     ''' centred. For example, a bound 20 pixels high with text 14 pixels high gives an offset of 3.
     ''' The brush is created on each call and disposed after drawing.
     ''' </summary>
-    Private Sub Combo壁パラＩＤ_DrawItem(sender As Object, e As System.Windows.Forms.DrawItemEventArgs)
+    Friend Sub Combo壁パラＩＤ_DrawItem(sender As Object, e As System.Windows.Forms.DrawItemEventArgs)
         '既定の背景を描く
         e.DrawBackground()
 

@@ -1,0 +1,8 @@
+Public Class Start
+
+    Public Sub New()
+        InitializeComponent()
+
+        Labelバージョン.Text = VERSION & VERSIONSUB
+    End Sub
+End Class
