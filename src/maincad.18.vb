@@ -199,7 +199,7 @@ Partial Public Class maincad
             Call 壁倒壊解析_read()
         ElseIf LCase(Microsoft.VisualBasic.Right(fName, 4)) = "ta5n" Or LCase(Microsoft.VisualBasic.Right(fName, 3)) = "ta3" Then
             Call Taishindata_read()
-        ElseIf LCase(Microsoft.VisualBasic.Right(fName, 4)) = "ta5w" Then
+        ElseIf LCase(Microsoft.VisualBasic.Right(fName, 4)) = "ta5w" Or LCase(Microsoft.VisualBasic.Right(fName, 4)) = "ta3w" Then
             Call 耐震倒壊解析_read()
         End If
 

@@ -336,7 +336,8 @@ Partial Public Class maincad
                 ElseIf (LCase(Strings.Right(kari, 4)) = "ta5n") _
                     Or (LCase(Strings.Right(kari, 3)) = "ta3") Then                        '耐震解析データ読込
                     Call Taishindata_read()
-                ElseIf (LCase(Strings.Right(kari, 4)) = "ta5w") Then                        '耐震解析データ
+                ElseIf (LCase(Strings.Right(kari, 4)) = "ta5w") _
+                    Or (LCase(Strings.Right(kari, 4)) = "ta3w") Then                        '耐震解析データ
                     Call 耐震倒壊解析_read()
                 End If
                 UNCName = ""
