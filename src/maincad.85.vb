@@ -161,7 +161,7 @@ AA3:
 
         ' Val gives 0 for blank or non-numeric boxes, so an empty box counts as zero instead of
         ' raising an error.
-        R = Val(Textバル荷重1.Text) + Val(Textバル積載1.Text) * Val(Textバル面積1.Text)
+        R = (Val(Textバル荷重1.Text) + Val(Textバル積載1.Text)) * Val(Textバル面積1.Text)
         ' Same round-up to 0.01 as the area. Example: 3.201 becomes 3.21.
         R = Fix(R * 100 + 0.9) / 100
 
@@ -177,7 +177,7 @@ AA3:
         Dim R As Single
         R = 0.0
 
-        R = Val(Textバル荷重2.Text) + Val(Textバル積載2.Text) * Val(Textバル面積2.Text)
+        R = (Val(Textバル荷重2.Text) + Val(Textバル積載2.Text)) * Val(Textバル面積2.Text)
         R = Fix(R * 100 + 0.9) / 100
 
         Textバル重量2.Text = Format(R, "0.00")
