@@ -408,6 +408,10 @@ Partial Public Class maincad
             ToolStrip戻る.Enabled = True
             戻るToolStripMenuItem.Enabled = True
             ToolStrip1.Enabled = True
+
+        ElseIf (WorkSentakuSyile = 0 Or WorkSentakuSyile = 13) And (WorkStyle = 4 Or WorkStyle = 5) Then
+            ' Floors (and guide lines with them) go the same way in 水平構面移動複写.
+            水平構面移動複写()
         End If
 
         ' This runs after every branch, including when no branch matched. So whenever the input

@@ -283,8 +283,18 @@ Partial Public Class maincad
         es3 = Convert.FromBase64String(abeTvPw)
         abeTvPw = System.Text.Encoding.UTF8.GetString(es3)
     End Sub
+    ''' <summary>
+    ''' Paints the edges of the area polygon being entered (vertices 1 .. TakakuCount - 1) on the
+    ''' board bitmap, as 前に戻る does.
+    ''' </summary>
     Private Sub SankakuPaint2()
-
+        Dim i As Integer
+        Dim penc As Pen
+        penc = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0)))
+        penc.Width = 120
+        For i = 1 To TakakuCount - 2
+            g.DrawLine(penc, Int(TakakuX(i)), Int(TakakuY(i)), Int(TakakuX(i + 1)), Int(TakakuY(i + 1)))
+        Next
     End Sub
     ''' <summary>
     ''' Makes a copy of line WorkLine offset by Oset toward the side where (WX, WY) lies. Example:

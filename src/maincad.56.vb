@@ -897,6 +897,9 @@ Partial Public Class maincad
         ' transform it had before the labels.
         g.ScaleTransform(1, -1)
 
+        '入力中の面積ライン
+        If TakakuNyurokuChk = True Then SankakuPaint2()
+
     End Sub
 
 

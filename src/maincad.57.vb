@@ -96,11 +96,11 @@ Partial Public Class maincad
                     ' becomes 4: segments 1-2 and 2-3 are redrawn, point 3 becomes the new start,
                     ' and point 4 is dropped.
                     If TakakuCount > 2 Then
-                        ' The board is redrawn first so the remaining segments are painted over it
-                        ' rather than erased by it.
+                        ' The last point is dropped before the redraw, which paints the remaining
+                        ' segments through SankakuPaint2.
+                        TakakuCount = TakakuCount - 1
                         GamenSaihyoji()
 
-                        TakakuCount = TakakuCount - 1
                         For i = 1 To TakakuCount - 2
                             AX(1) = Int((TakakuX(i)))
                             AX(2) = Int((TakakuY(i)))
@@ -144,8 +144,8 @@ Partial Public Class maincad
                     End If
                 Else
                     ' Column 8 holds the group number. Every row of the latest group has all ten
-                    ' columns cleared, and the group counter goes back one.
-                    If MensekiData(MensekiCount, 8) = KobetuMensekiCount Then
+                    ' columns cleared; ＤＡＴＡ整理 then drops them and sets the group counter.
+                    If MensekiCount > 0 AndAlso MensekiData(MensekiCount - 1, 8) = KobetuMensekiCount Then
                         For i = 0 To (MensekiCount - 1)
                             If MensekiData(i, 8) = KobetuMensekiCount Then
                                 For j = 0 To 9
@@ -153,14 +153,13 @@ Partial Public Class maincad
                                 Next j
                             End If
                         Next i
-                        KobetuMensekiCount = KobetuMensekiCount - 1
                     End If
 
                     ＤＡＴＡ整理()
 
-                    ' Undo stays enabled only while the row at MensekiCount still carries the
-                    ' current group number.
-                    If MensekiData(MensekiCount, 8) = KobetuMensekiCount Then
+                    ' Undo stays enabled only while the last row still carries the current group
+                    ' number.
+                    If MensekiCount > 0 AndAlso MensekiData(MensekiCount - 1, 8) = KobetuMensekiCount Then
 
 
                     Else

@@ -58,7 +58,8 @@ Partial Public Class maincad
                     OukaZaiData(i, 9) = Microsoft.VisualBasic.Left(ComboＲ階梁材寸法.Text, InStr(ComboＲ階梁材寸法.Text, "*") - 1)
                     OukaZaiData(i, 10) = Microsoft.VisualBasic.Mid(ComboＲ階梁材寸法.Text, InStr(ComboＲ階梁材寸法.Text, "*") + 1)
                 End If
-                OukaZaiData(i, 11) = Combo横架材パラＩＤ.Text
+                ' The sill (level 1) takes its own parameter ID.
+                OukaZaiData(i, 11) = IIf(OukaZaiData(i, 0) = 1, Combo土台横架材パラＩＤ.Text, Combo横架材パラＩＤ.Text)
                 OukaZaiData(i, 12) = Combo横架材両端接合パラＩＤ.Text
                 ' Both ends get the same joint ID.
                 OukaZaiData(i, 13) = Combo横架材両端接合パラＩＤ.Text
@@ -89,10 +90,10 @@ Partial Public Class maincad
                         Kabe1Data(i, 9) = Val(Text窓小建具.Text)
                     End If
                     Kabe1Data(i, 7) = Combo有開口壁パラＩＤ.Text
-                    ' Columns 10 and 11 keep the whole size text unsplit, unlike beams and
+                    ' Columns 10 and 11 take the frame size split at "*", as for beams and
                     ' columns.
-                    Kabe1Data(i, 10) = Combo窓上下端材寸法.Text
-                    Kabe1Data(i, 11) = Combo窓上下端材寸法.Text
+                    Kabe1Data(i, 10) = Microsoft.VisualBasic.Left(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") - 1)
+                    Kabe1Data(i, 11) = Microsoft.VisualBasic.Mid(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") + 1)
                     Kabe1Data(i, 12) = Combo窓上下端材パラＩＤ.Text
                     Kabe1Data(i, 13) = Combo窓上下端材両端接合パラＩＤ.Text
                 End If
@@ -119,8 +120,8 @@ Partial Public Class maincad
                         Kabe2Data(i, 9) = Val(Text窓小建具.Text)
                     End If
                     Kabe2Data(i, 7) = Combo有開口壁パラＩＤ.Text
-                    Kabe2Data(i, 10) = Combo窓上下端材寸法.Text
-                    Kabe2Data(i, 11) = Combo窓上下端材寸法.Text
+                    Kabe2Data(i, 10) = Microsoft.VisualBasic.Left(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") - 1)
+                    Kabe2Data(i, 11) = Microsoft.VisualBasic.Mid(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") + 1)
                     Kabe2Data(i, 12) = Combo窓上下端材パラＩＤ.Text
                     Kabe2Data(i, 13) = Combo窓上下端材両端接合パラＩＤ.Text
                 End If
@@ -147,8 +148,8 @@ Partial Public Class maincad
                         Kabe3Data(i, 9) = Val(Text窓小建具.Text)
                     End If
                     Kabe3Data(i, 7) = Combo有開口壁パラＩＤ.Text
-                    Kabe3Data(i, 10) = Combo窓上下端材寸法.Text
-                    Kabe3Data(i, 11) = Combo窓上下端材寸法.Text
+                    Kabe3Data(i, 10) = Microsoft.VisualBasic.Left(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") - 1)
+                    Kabe3Data(i, 11) = Microsoft.VisualBasic.Mid(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") + 1)
                     Kabe3Data(i, 12) = Combo窓上下端材パラＩＤ.Text
                     Kabe3Data(i, 13) = Combo窓上下端材両端接合パラＩＤ.Text
                 End If

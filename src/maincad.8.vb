@@ -234,7 +234,7 @@ Partial Public Class maincad
             Case 3 '四角床ＲＢ
                 If RadioButton四角床.Checked = False Then Exit Sub
                 WorkStyle = 3
-                WorkLineCount = YukaCount '四角形配置数
+                WorkLineCount = IIf(WorkSentakuSyile = 13, Yuka2Count, YukaCount) '四角形配置数
                 RadioButton四角床.FlatStyle = System.Windows.Forms.FlatStyle.Popup
                 ToolStripStatusLabel1.Text = "　四角の始点を左クリック"
                 '「壁内のエリア検索」初期化
