@@ -54,6 +54,7 @@ Partial Public Class maincad
         LabelＹ座標D.ForeColor = Color.Black
 
         Panel属性移動.Visible = False
+        ToolStrip1.Enabled = True
         ' The status text is compared literally. If that prompt's wording changes where it is set,
         ' this branch stops running.
         If ((WorkStyle = 4 Or WorkStyle = 5) And ToolStripStatusLabel1.Text = "　基準点を左クリック　取り消しは、右クリック") Then

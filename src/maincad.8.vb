@@ -99,6 +99,7 @@ Partial Public Class maincad
         ' By default the attribute-move panel is hidden and its set button shown. Case 19 reverses
         ' both to use the panel for coordinate entry.
         Panel属性移動.Visible = False
+        ToolStrip1.Enabled = True
         Button属性移動設定.Visible = True
 
         '部材属性移動中なら中止
