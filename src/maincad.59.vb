@@ -165,8 +165,8 @@ Label_7:
 Label_8:
         ComboＲ階梁材寸法.Text = buffer1(90)
         Combo３階梁材寸法.Text = buffer1(91)
-        ' An empty slot 92 or 106 keeps the combo's previous selection. The other ID slots have no
-        ' such guard, so an empty value there fails the ID split.
+        ' An empty slot 92, 102 or 106 keeps the combo's previous selection. The other ID slots have
+        ' no such guard, so an empty value there fails the ID split.
         If buffer1(92) = "" Then
         Else
             chk_buff = Strings.Left(buffer1(92), InStr(buffer1(92), "  ") - 1)
@@ -227,6 +227,7 @@ Label_16:
 Label_17:
         Combo準壁パラＩＤ.Text = nBuff
 Label_18:
+        If buffer1(102) = "" Then GoTo Label_20
         chk_buff = Strings.Left(buffer1(102), InStr(buffer1(102), "  ") - 1)
         For i = 0 To Combo有開口壁パラＩＤ.Items.Count - 1
             nBuff = Combo有開口壁パラＩＤ.Items(i).ToString()

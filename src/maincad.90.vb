@@ -427,6 +427,8 @@ YusenKen:
                 Next i
                 '読込記録を更新
                 KOJIFOLDACount = j
+                ' As in the missing-file branch, an emptied list removes the saved file, which exit does not rewrite.
+                If j = 0 And Dir(KihonFolder & "\読込記録.dat") <> "" Then System.IO.File.Delete(KihonFolder & "\読込記録.dat")
                 For i = 0 To 19
                     KOJIFOLDA(i) = ""
                 Next i
