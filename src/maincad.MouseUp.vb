@@ -124,25 +124,9 @@ Partial Public Class maincad
         ptEnd = New Point(-500000, -500000)
 
         If WorkStyle = 0 Then
-            '補助線：水平・垂直はそろえ、主方向の小さい方を始点にする
-            If Int(Y1 * 10) / 10 = Int(Y2 * 10) / 10 Then
-                Y2 = Y1
-            ElseIf Int(X1 * 10) / 10 = Int(X2 * 10) / 10 Then
-                X2 = X1
-            End If
-            If Math.Abs(X1 - X2) >= Math.Abs(Y1 - Y2) Then
-                If X1 < X2 Then
-                    If 作図行追加(X1, Y1, X2, Y2) = False Then Exit Sub
-                Else
-                    If 作図行追加(X2, Y2, X1, Y1) = False Then Exit Sub
-                End If
-            Else
-                If Y1 < Y2 Then
-                    If 作図行追加(X1, Y1, X2, Y2) = False Then Exit Sub
-                Else
-                    If 作図行追加(X2, Y2, X1, Y1) = False Then Exit Sub
-                End If
-            End If
+            '補助線：水平・垂直はそろえ、主方向の小さい方を始点にする（補助線書込）
+            If 作図行追加(X1, Y1, X2, Y2) = False Then Exit Sub
+            Call 補助線書込(HojosenCount - 1, X1, Y1, X2, Y2)
             Call 補助線オフセット非表示()
         Else
             '線分の向きをそろえる（縦：Ｙ昇順、横：Ｘ昇順、斜め：Ｙ昇順）
