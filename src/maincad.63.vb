@@ -269,6 +269,8 @@ Partial Public Class maincad
             ' Marks the drawing as changed and enables undo for the move or copy.
             HozonCHK = True : drawFlag = False
             IdoHukusyaChk = False
+            ' The typed values stay in the boxes, so the CR's KeyPress must not move or copy again.
+            e.SuppressKeyPress = True
             ToolStrip戻る.Enabled = True
             戻るToolStripMenuItem.Enabled = True
 
@@ -394,6 +396,7 @@ Partial Public Class maincad
             End If
             HozonCHK = True : drawFlag = False
             IdoHukusyaChk = False
+            e.SuppressKeyPress = True
             ToolStrip戻る.Enabled = True
             戻るToolStripMenuItem.Enabled = True
         End If
