@@ -115,11 +115,12 @@ Partial Public Class maincad
                         ptStart.Y = (sapy - Inth) * scaleFactor
                     ElseIf WorkStyle = 18 Then
 
-                    ElseIf WorkStyle = 31 Then
+                    ElseIf WorkStyle = 31 Or TakakuNyurokuChk Then
                         '（起点を移動）   5.28  20151206
                         ptTotyu.X = (TakakuX(1) - sapx) * scaleFactor
                         ptTotyu.Y = (sapy - TakakuY(1)) * scaleFactor
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
+                        KakudaiKaisu = 0
                         ' ptStart follows the vertex at TakakuCount - 1, so TakakuCount must be at
                         ' least 1 for the index to stay in range.
                         ptStart.X = (TakakuX(TakakuCount - 1) - sapx) * scaleFactor
@@ -209,11 +210,12 @@ Partial Public Class maincad
                         ptStart.Y = (sapy - Inth) * scaleFactor
                     ElseIf WorkStyle = 18 Then
 
-                    ElseIf WorkStyle = 31 Then
+                    ElseIf WorkStyle = 31 Or TakakuNyurokuChk Then
                         '（起点を移動）   5.28  20151206
                         ptTotyu.X = (TakakuX(1) - sapx) * scaleFactor
                         ptTotyu.Y = (sapy - TakakuY(1)) * scaleFactor
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
+                        KakudaiKaisu = 0
                         ptStart.X = (TakakuX(TakakuCount - 1) - sapx) * scaleFactor
                         ptStart.Y = (sapy - TakakuY(TakakuCount - 1)) * scaleFactor
                     Else
@@ -296,11 +298,12 @@ Partial Public Class maincad
                         ptStart.Y = (sapy - Inth) * scaleFactor
                     ElseIf WorkStyle = 18 Then
 
-                    ElseIf WorkStyle = 31 Then
+                    ElseIf WorkStyle = 31 Or TakakuNyurokuChk Then
                         '（起点を移動）   5.28  20151206
                         ptTotyu.X = (TakakuX(1) - sapx) * scaleFactor
                         ptTotyu.Y = (sapy - TakakuY(1)) * scaleFactor
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
+                        KakudaiKaisu = 0
                         ptStart.X = (TakakuX(TakakuCount - 1) - sapx) * scaleFactor
                         ptStart.Y = (sapy - TakakuY(TakakuCount - 1)) * scaleFactor
                     Else

@@ -401,10 +401,11 @@ Partial Public Class maincad
                         ptStart.X = (xx - xxx) * scaleFactor
                         ptStart.Y = (yy - yyy) * scaleFactor
                     ElseIf WorkStyle = 18 Then
-                    ElseIf WorkStyle = 31 Then
+                    ElseIf WorkStyle = 31 Or TakakuNyurokuChk Then
                         ptTotyu.X = (TakakuX(1) - xxx) * scaleFactor
                         ptTotyu.Y = (yy - TakakuY(1)) * scaleFactor
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
+                        KakudaiKaisu = 0
                         ' The last point is index TakakuCount - 1, so this relies on TakakuCount
                         ' being at least 1 whenever WorkStyle is 31.
                         ptStart.X = (TakakuX(TakakuCount - 1) - xxx) * scaleFactor
@@ -497,10 +498,11 @@ Partial Public Class maincad
                         ptStart.X = (xx - xxx) * scaleFactor
                         ptStart.Y = (yy - yyy) * scaleFactor
                     ElseIf WorkStyle = 18 Then
-                    ElseIf WorkStyle = 31 Then
+                    ElseIf WorkStyle = 31 Or TakakuNyurokuChk Then
                         ptTotyu.X = (TakakuX(1) - xxx) * scaleFactor
                         ptTotyu.Y = (yy - TakakuY(1)) * scaleFactor
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
+                        KakudaiKaisu = 0
                         ptStart.X = (TakakuX(TakakuCount - 1) - xxx) * scaleFactor
                         ptStart.Y = (yy - TakakuY(TakakuCount - 1)) * scaleFactor
                     Else
@@ -583,10 +585,11 @@ Partial Public Class maincad
                         ptStart.Y = (yy - yyy) * scaleFactor
 
                     ElseIf WorkStyle = 18 Then
-                    ElseIf WorkStyle = 31 Then
+                    ElseIf WorkStyle = 31 Or TakakuNyurokuChk Then
                         ptTotyu.X = (TakakuX(1) - xxx) * scaleFactor
                         ptTotyu.Y = (yy - TakakuY(1)) * scaleFactor
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
+                        KakudaiKaisu = 0
                         ptStart.X = (TakakuX(TakakuCount - 1) - xxx) * scaleFactor
                         ptStart.Y = (yy - TakakuY(TakakuCount - 1)) * scaleFactor
                     Else

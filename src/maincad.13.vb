@@ -167,10 +167,11 @@ Partial Public Class maincad
                         ptStart.Y = CInt((BasePY - curPtY) * scaleFactor)
                     ElseIf WorkStyle = 18 Then
 
-                    ElseIf WorkStyle = 31 Then
+                    ElseIf WorkStyle = 31 Or TakakuNyurokuChk Then
                         ptTotyu.X = CInt((TakakuX(1) - BasePX) * scaleFactor)
                         ptTotyu.Y = CInt((BasePY - TakakuY(1)) * scaleFactor)
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
+                        KakudaiKaisu = 0
                         ' The last entry, at TakakuCount - 1, sets ptStart, while ptTotyu comes
                         ' from entry 1.
                         ptStart.X = CInt((TakakuX(TakakuCount - 1) - BasePX) * scaleFactor)
@@ -270,10 +271,11 @@ Partial Public Class maincad
                         ptStart.Y = CInt((BasePY - curPtY) * scaleFactor)
                     ElseIf WorkStyle = 18 Then
 
-                    ElseIf WorkStyle = 31 Then
+                    ElseIf WorkStyle = 31 Or TakakuNyurokuChk Then
                         ptTotyu.X = CInt((TakakuX(1) - BasePX) * scaleFactor)
                         ptTotyu.Y = CInt((BasePY - TakakuY(1)) * scaleFactor)
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
+                        KakudaiKaisu = 0
                         ptStart.X = CInt((TakakuX(TakakuCount - 1) - BasePX) * scaleFactor)
                         ptStart.Y = CInt((BasePY - TakakuY(TakakuCount - 1)) * scaleFactor)
 

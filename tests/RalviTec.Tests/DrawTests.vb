@@ -217,6 +217,19 @@ Public Class DrawTests
     End Sub
 
     <Fact>
+    Public Sub A_zoom_while_a_polygon_is_drawn_keeps_its_closing_line_on_the_first_vertex()
+        Dim m = Board()
+        Use(m.RadioButton床面積)
+        Click(m, 910, 910) : Click(m, 1820, 910)
+        Use(m.ToolStrip拡大１)
+        Dim first = m.main_bord.PointToScreen(CType(CallPrivate(m, "作図画素", 910, 910), Drawing.Point))
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Assert.Equal(first, GetType(maincad).GetField("ptTotyu", flags).GetValue(m))
+        Assert.Equal(0, GetType(maincad).GetField("KakudaiKaisu", flags).GetValue(m))
+        CloseMain()
+    End Sub
+
+    <Fact>
     Public Sub 初期値一括変更_splits_window_frame_sizes_and_gives_sills_their_ID()
         Dim m = Board()
         Module1.Kabe1Data(0, 14) = 3 : Module1.Kabe1Count = 1
