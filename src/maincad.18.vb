@@ -28,6 +28,7 @@ Partial Public Class maincad
             MessageBox.Show("ファイルが複数のため、読み込みできません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
+        ListBox1.Items(0) = Replace(ListBox1.Items(0).ToString, "/", "\")
         fName = ListBox1.Items(0).ToString
 
         '------------------------------------------------------------------------------------------

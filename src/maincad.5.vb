@@ -420,7 +420,7 @@ setdone1:
         ToolTip1.SetToolTip(Radio床仕上21, "合板（根太含）" & vbCrLf & "床ばり" & vbCrLf & "天井")
         ToolTip1.SetToolTip(Radio床仕上22, "畳敷（床板・根太含）" & vbCrLf & "床ばり" & vbCrLf & "天井")
 
-        KihonFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\倒壊解析ConvW"
+        KihonFolder = Replace(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "/", "\") & "\倒壊解析ConvW"
         If System.IO.Directory.Exists(KihonFolder) Then
         Else
             System.IO.Directory.CreateDirectory(KihonFolder)
@@ -808,7 +808,7 @@ setdone1:
         ' used.
         For Each Str As String In My.Application.CommandLineArgs
             Console.WriteLine(Str)
-            KanrenFileName = Str
+            KanrenFileName = Replace(Str, "/", "\")
         Next
 
         If KanrenFileName <> "" Then

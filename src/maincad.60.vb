@@ -534,8 +534,8 @@ Partial Public Class maincad
                     Exit For
                 End If
             Next
-            ' This drops the trailing "\". It assumes the path held at least one "\". Otherwise
-            ' Len is 0 and Left is given a length of -1.
+            ' This drops the trailing "\". The dialog's "/" were turned into "\" as its path was
+            ' taken, so the path holds at least one.
             DATADRIVE = Microsoft.VisualBasic.Left(DATADRIVE, Len(DATADRIVE) - 1)
             FileName = Pstr1
         ElseIf FileChk = 3 Then

@@ -116,6 +116,7 @@ Partial Public Class maincad
         End If
         openret = OpenFileDialog1.ShowDialog()
         If openret = Windows.Forms.DialogResult.OK Then
+            OpenFileDialog1.FileName = Replace(OpenFileDialog1.FileName, "/", "\")
             selname = OpenFileDialog1.FileName
 
             ' kaisu starts at 1 and rises by one per backslash, so 11 backslashes reach 12 and the
@@ -518,6 +519,7 @@ gamengettei:
 
 
         If openret = Windows.Forms.DialogResult.OK Then
+            SaveFileDialog1.FileName = Replace(SaveFileDialog1.FileName, "/", "\")
             selname = SaveFileDialog1.FileName
 
             kaisu = 1

@@ -100,6 +100,7 @@ Partial Public Class maincad
         SaveFileDialog1.FileName = FileName2
 zzzz:
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            SaveFileDialog1.FileName = Replace(SaveFileDialog1.FileName, "/", "\")
             wFolder = SaveFileDialog1.FileName
             ' Each pass strips one leading folder. Paths with at most 10 backslashes run out of
             ' backslashes and jump to aaaaaa. With 11 or more, the loop finishes and the save is

@@ -156,6 +156,22 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub Save_as_then_open_take_the_slash_path_that_Monos_dialogs_give()
+        Dim m = StartMain()
+        Dim d = 試験フォルダ()
+        Dim path = d.Replace("\", "/") & "/斜線.tkcn"
+        二階建を作る(m)
+
+        ダイアログで(m.SaveFileDialog1, path, Sub() m.名前を付けて保存ToolStripMenuItem.PerformClick())
+        Module1.FileNew()
+        ダイアログで(m.OpenFileDialog1, path, Sub() m.開くToolStripMenuItem.PerformClick())
+        二階建か確かめる(m)
+        Assert.Equal(d, Module1.DATADRIVE)
+        Assert.EndsWith("　　斜線.tkcn", m.Text)
+        CloseMain()
+    End Sub
+
+    <Fact>
     Public Sub Open_brings_a_project_back_whole_with_its_lock_a_foreign_lock_reads_only_and_a_non_project_is_refused()
         Dim m = StartMain()
         Dim d = 試験フォルダ()
