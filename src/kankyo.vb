@@ -68,8 +68,11 @@ Public Class kankyo
         If KOJIFOLDACount > 0 Then
             maincad.読込履歴ToolStripMenuItem.Enabled = True
         End If
-        maincad.編集ToolStripMenuItem.Enabled = True
-        maincad.表示ToolStripMenuItem.Enabled = True
+        ' 編集 and 表示 come back only with the board in view; the overview tabs keep them disabled.
+        If JikuHyoji = 0 Then
+            maincad.編集ToolStripMenuItem.Enabled = True
+            maincad.表示ToolStripMenuItem.Enabled = True
+        End If
         maincad.環境設定ToolStripMenuItem.Enabled = True
         maincad.ヘルプToolStripMenuItem.Enabled = True
         System.Windows.Forms.Application.DoEvents()

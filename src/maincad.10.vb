@@ -121,8 +121,8 @@ Partial Public Class maincad
                         ptTotyu.Y = (sapy - TakakuY(1)) * scaleFactor
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
                         KakudaiKaisu = 0
-                        ' ptStart follows the vertex at TakakuCount - 1, so TakakuCount must be at
-                        ' least 1 for the index to stay in range.
+                        ' For WorkStyle 31 and for a polygon in progress (TakakuNyurokuChk), ptStart
+                        ' follows the vertex at TakakuCount - 1, so TakakuCount must be at least 1.
                         ptStart.X = (TakakuX(TakakuCount - 1) - sapx) * scaleFactor
                         ptStart.Y = (sapy - TakakuY(TakakuCount - 1)) * scaleFactor
                     Else

@@ -334,9 +334,9 @@ Partial Public Class maincad
                     xxx = Int(-w / 2 - w * GentenX)
                     yy = Int(h / 2 + h * GentenY)
                     ' WorkStyle 7 places the guides on SankakuX/SankakuY vertices, and WorkStyle
-                    ' 31 on TakakuX/TakakuY points. WorkStyle 18 re-projects nothing, so its
-                    ' guides keep their old pixel positions. For any Sankaku other than 0 or 1,
-                    ' neither point changes.
+                    ' 31 or a polygon in progress (TakakuNyurokuChk) on TakakuX/TakakuY points.
+                    ' WorkStyle 18 re-projects nothing, so its guides keep their old pixel
+                    ' positions. For any Sankaku other than 0 or 1, neither point changes.
                     If WorkStyle = 7 Then
                         If Sankaku = 0 Then
                             ptStart.X = (SankakuX(0) - xxx) * scaleFactor
@@ -407,7 +407,7 @@ Partial Public Class maincad
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
                         KakudaiKaisu = 0
                         ' The last point is index TakakuCount - 1, so this relies on TakakuCount
-                        ' being at least 1 whenever WorkStyle is 31.
+                        ' being at least 1 whenever WorkStyle is 31 or a polygon is in progress.
                         ptStart.X = (TakakuX(TakakuCount - 1) - xxx) * scaleFactor
                         ptStart.Y = (yy - TakakuY(TakakuCount - 1)) * scaleFactor
                     Else

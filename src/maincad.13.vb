@@ -172,8 +172,8 @@ Partial Public Class maincad
                         ptTotyu.Y = CInt((BasePY - TakakuY(1)) * scaleFactor)
                         ptTotyu = main_bord.PointToScreen(ptTotyu)
                         KakudaiKaisu = 0
-                        ' The last entry, at TakakuCount - 1, sets ptStart, while ptTotyu comes
-                        ' from entry 1.
+                        ' For WorkStyle 31 or a polygon in progress, the last entry, at
+                        ' TakakuCount - 1, sets ptStart, while ptTotyu comes from entry 1.
                         ptStart.X = CInt((TakakuX(TakakuCount - 1) - BasePX) * scaleFactor)
                         ptStart.Y = CInt((BasePY - TakakuY(TakakuCount - 1)) * scaleFactor)
 

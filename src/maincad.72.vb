@@ -59,7 +59,11 @@ Partial Public Class maincad
                     OukaZaiData(i, 10) = Microsoft.VisualBasic.Mid(ComboＲ階梁材寸法.Text, InStr(ComboＲ階梁材寸法.Text, "*") + 1)
                 End If
                 ' The sill (level 1) takes its own parameter ID.
-                OukaZaiData(i, 11) = IIf(OukaZaiData(i, 0) = 1, Combo土台横架材パラＩＤ.Text, Combo横架材パラＩＤ.Text)
+                If OukaZaiData(i, 0) = 1 Then
+                    OukaZaiData(i, 11) = Combo土台横架材パラＩＤ.Text
+                Else
+                    OukaZaiData(i, 11) = Combo横架材パラＩＤ.Text
+                End If
                 OukaZaiData(i, 12) = Combo横架材両端接合パラＩＤ.Text
                 ' Both ends get the same joint ID.
                 OukaZaiData(i, 13) = Combo横架材両端接合パラＩＤ.Text

@@ -235,7 +235,11 @@ Partial Public Class maincad
             Case 3 '四角床ＲＢ
                 If RadioButton四角床.Checked = False Then Exit Sub
                 WorkStyle = 3
-                WorkLineCount = IIf(WorkSentakuSyile = 13, Yuka2Count, YukaCount) '四角形配置数
+                If WorkSentakuSyile = 13 Then
+                    WorkLineCount = Yuka2Count '四角形配置数
+                Else
+                    WorkLineCount = YukaCount '四角形配置数
+                End If
                 RadioButton四角床.FlatStyle = System.Windows.Forms.FlatStyle.Popup
                 ToolStripStatusLabel1.Text = "　四角の始点を左クリック"
                 '「壁内のエリア検索」初期化

@@ -187,8 +187,16 @@ Partial Public Class maincad
             Exit Sub
         End If
 
-        X1 = IIf(PX1 < WX, PX1, WX) : X2 = IIf(PX1 < WX, WX, PX1)
-        Y1 = IIf(PY1 < WY, PY1, WY) : Y2 = IIf(PY1 < WY, WY, PY1)
+        If PX1 < WX Then
+            X1 = PX1 : X2 = WX
+        Else
+            X1 = WX : X2 = PX1
+        End If
+        If PY1 < WY Then
+            Y1 = PY1 : Y2 = WY
+        Else
+            Y1 = WY : Y2 = PY1
+        End If
         '幅・奥行０は不可
         If X1 = X2 Or Y1 = Y2 Then
             Console.Beep()
@@ -290,7 +298,6 @@ Partial Public Class maincad
 
         If TakakuNyurokuChk = False Or drawFlag = False Then
             '最初の点
-            TakakuCount = 1
             TakakuX(1) = WX
             TakakuY(1) = WY
             TakakuCount = 2
@@ -367,7 +374,11 @@ Partial Public Class maincad
 
         KobetuMensekiCount = KobetuMensekiCount + 1
         For i = 1 To n
-            k = IIf(i = n, 1, i + 1)
+            If i = n Then
+                k = 1
+            Else
+                k = i + 1
+            End If
             MensekiData(MensekiCount, 0) = Kaisu
             MensekiData(MensekiCount, 1) = TakakuX(i)
             MensekiData(MensekiCount, 2) = TakakuY(i)
@@ -472,7 +483,11 @@ Partial Public Class maincad
                     Case Else : Sunpo = ComboＲ階梁材寸法.Text
                 End Select
                 OK = 作図寸法分割(Sunpo, R(9), R(10))
-                R(11) = IIf(Kaisu = 1, Combo土台横架材パラＩＤ.Text, Combo横架材パラＩＤ.Text)
+                If Kaisu = 1 Then
+                    R(11) = Combo土台横架材パラＩＤ.Text
+                Else
+                    R(11) = Combo横架材パラＩＤ.Text
+                End If
                 R(12) = 作図ＩＤ(Combo横架材両端接合パラＩＤ.Text)
                 R(13) = R(12)
                 R(17) = "" : R(18) = ""
@@ -480,7 +495,11 @@ Partial Public Class maincad
             Case 28, 29 '外壁長・内壁長
                 Tbl = KabetyoData : N = KabetyoCount : Genkai = 200
                 R(3) = 0 : R(6) = 0
-                R(7) = IIf(WorkStyle = 28, 1, 2)
+                If WorkStyle = 28 Then
+                    R(7) = 1
+                Else
+                    R(7) = 2
+                End If
             Case 36, 69 '筋かい（たすき 3、片 1）
                 Tbl = SujikaiData : N = SujikaiCount : Genkai = 500
                 If Trim(Setugobuselect) <> "" Then
@@ -498,7 +517,11 @@ Partial Public Class maincad
                 Else
                     R(7) = Combo筋かいパラＩＤ.Text
                 End If
-                R(8) = IIf(WorkStyle = 36, 3, 1)
+                If WorkStyle = 36 Then
+                    R(8) = 3
+                Else
+                    R(8) = 1
+                End If
                 OK = 作図ＩＤ有(R(7))
             Case 42 To 47 '壁（種類 0 耐力壁～5 小窓）
                 If WorkSentakuSyile = 9 Then
@@ -541,8 +564,11 @@ Partial Public Class maincad
             Return False
         End If
         If N >= Genkai Then
-            If WorkStyle = 3 Then
-                MessageBox.Show(IIf(WorkSentakuSyile = 13, "水平構面２", "水平構面１") & "は、全階で５００箇所以上配置できませんので、" & vbCr & _
+            If WorkStyle = 3 And WorkSentakuSyile = 13 Then
+                MessageBox.Show("水平構面２は、全階で５００箇所以上配置できませんので、" & vbCr & _
+                    "配置しません。" & vbCr, "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ElseIf WorkStyle = 3 Then
+                MessageBox.Show("水平構面１は、全階で５００箇所以上配置できませんので、" & vbCr & _
                     "配置しません。" & vbCr, "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("ＤＡＴＡが、許容値に達しています。", "作図不能", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

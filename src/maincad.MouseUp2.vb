@@ -12,7 +12,7 @@ Partial Public Class maincad
         Dim dat(,) As Object
         Dim i, j, k, n, cnt As Integer
         Dim x1, y1, x2, y2 As Double
-        Dim g As Object
+        Dim KobetuNo As Object
         Dim HojoMae As Boolean
 
         If e.Button <> MouseButtons.Left And e.Button <> MouseButtons.Right Then Exit Sub
@@ -31,10 +31,10 @@ Partial Public Class maincad
                         Console.Beep()
                         Exit Sub
                     End If
-                    g = MensekiData(WorkLine - 1, 8)
+                    KobetuNo = MensekiData(WorkLine - 1, 8)
                     n = 0
                     For i = 0 To MensekiCount - 1
-                        If MensekiData(i, 8) = g Then
+                        If MensekiData(i, 8) = KobetuNo Then
                             n = n + 1
                             For j = 0 To 9
                                 ItijiData(n, j) = MensekiData(i, j)
@@ -91,10 +91,22 @@ Partial Public Class maincad
                     If ptEnd.X <> -500000 Then DrawRubberLine(ptStart, ptEnd)
                     ptEnd.X = -500000
                     ptEnd.Y = -500000
-                    x1 = Math.Min(CDbl(PX1), CDbl(WX)) : x2 = Math.Max(CDbl(PX1), CDbl(WX))
-                    y1 = Math.Min(CDbl(PY1), CDbl(WY)) : y2 = Math.Max(CDbl(PY1), CDbl(WY))
+                    If PX1 < WX Then
+                        x1 = PX1 : x2 = WX
+                    Else
+                        x1 = WX : x2 = PX1
+                    End If
+                    If PY1 < WY Then
+                        y1 = PY1 : y2 = WY
+                    Else
+                        y1 = WY : y2 = PY1
+                    End If
                     ' Guide lines keep their mark in column 9, members in column 19.
-                    j = IIf(HojosenYuseiChk, 9, 19)
+                    If HojosenYuseiChk Then
+                        j = 9
+                    Else
+                        j = 19
+                    End If
                     dat = 種別データ(cnt, HojosenYuseiChk)
                     n = 0
                     For i = 0 To cnt - 1
@@ -144,7 +156,14 @@ Partial Public Class maincad
                     End If
                     If WorkStyle = 5 Then
                         種別データ(cnt, HojosenYuseiChk)
-                        If cnt + ItijiDataCount > IIf(HojosenYuseiChk, 199, IIf(WorkSentakuSyile = 4, 800, 500)) Then
+                        If HojosenYuseiChk Then
+                            n = 199
+                        ElseIf WorkSentakuSyile = 4 Then
+                            n = 800
+                        Else
+                            n = 500
+                        End If
+                        If cnt + ItijiDataCount > n Then
                             MessageBox.Show("ＤＡＴＡが、許容値に達しています。", "作図不能", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             Exit Sub
                         End If
@@ -232,8 +251,16 @@ Partial Public Class maincad
                 If ptEnd.X <> -500000 Then DrawRubberLine(ptStart, ptEnd)
                 ptEnd.X = -500000
                 ptEnd.Y = -500000
-                x1 = Math.Min(CDbl(PX1), CDbl(WX)) : x2 = Math.Max(CDbl(PX1), CDbl(WX))
-                y1 = Math.Min(CDbl(PY1), CDbl(WY)) : y2 = Math.Max(CDbl(PY1), CDbl(WY))
+                If PX1 < WX Then
+                    x1 = PX1 : x2 = WX
+                Else
+                    x1 = WX : x2 = PX1
+                End If
+                If PY1 < WY Then
+                    y1 = PY1 : y2 = WY
+                Else
+                    y1 = WY : y2 = PY1
+                End If
                 dat = 種別データ(cnt, False)
                 WWorkLine = -1
                 For i = 0 To cnt - 1
@@ -343,8 +370,16 @@ Partial Public Class maincad
         Dim i, j, cnt, n As Integer
         Dim x1, y1, x2, y2 As Double
 
-        x1 = Math.Min(CDbl(PX1), CDbl(PX3)) : x2 = Math.Max(CDbl(PX1), CDbl(PX3))
-        y1 = Math.Min(CDbl(PY1), CDbl(PY3)) : y2 = Math.Max(CDbl(PY1), CDbl(PY3))
+        If PX1 < PX3 Then
+            x1 = PX1 : x2 = PX3
+        Else
+            x1 = PX3 : x2 = PX1
+        End If
+        If PY1 < PY3 Then
+            y1 = PY1 : y2 = PY3
+        Else
+            y1 = PY3 : y2 = PY1
+        End If
         If x1 = x2 And y1 = y2 Then Exit Sub
 
         n = 0
@@ -382,7 +417,11 @@ Partial Public Class maincad
         Dim dat(,) As Object
         Dim i, j, cnt, m As Integer
 
-        m = IIf(HojosenYuseiChk, 9, 19)
+        If HojosenYuseiChk Then
+            m = 9
+        Else
+            m = 19
+        End If
         If WorkStyle = 4 Then
             dat = 種別データ(cnt, HojosenYuseiChk)
             For i = 0 To cnt - 1
@@ -465,15 +504,15 @@ Partial Public Class maincad
             xb = xa
         End If
         If (Math.Abs(xa - xb) >= Math.Abs(ya - yb) And xa > xb) Or (Math.Abs(xa - xb) < Math.Abs(ya - yb) And ya > yb) Then
-            HojosenData(r, 1) = Int((xb * 10) + 0.1) / 10
-            HojosenData(r, 2) = Int((yb * 10) + 0.1) / 10
-            HojosenData(r, 4) = Int((xa * 10) + 0.1) / 10
-            HojosenData(r, 5) = Int((ya * 10) + 0.1) / 10
+            HojosenData(r, 1) = 作図丸め(xb)
+            HojosenData(r, 2) = 作図丸め(yb)
+            HojosenData(r, 4) = 作図丸め(xa)
+            HojosenData(r, 5) = 作図丸め(ya)
         Else
-            HojosenData(r, 1) = Int((xa * 10) + 0.1) / 10
-            HojosenData(r, 2) = Int((ya * 10) + 0.1) / 10
-            HojosenData(r, 4) = Int((xb * 10) + 0.1) / 10
-            HojosenData(r, 5) = Int((yb * 10) + 0.1) / 10
+            HojosenData(r, 1) = 作図丸め(xa)
+            HojosenData(r, 2) = 作図丸め(ya)
+            HojosenData(r, 4) = 作図丸め(xb)
+            HojosenData(r, 5) = 作図丸め(yb)
         End If
         HojosenData(r, 0) = Kaisu
         HojosenData(r, 3) = 0

@@ -33,7 +33,8 @@ Partial Public Class maincad
     End Sub
 
     ''' <summary>
-    ''' Reads a 壁Check / 耐震Check file in the program's binary convention (FileGet in Binary mode):
+    ''' Reads a 壁Check / 耐震Check file in the layout that README describes, the real files' layout not
+    ''' being known (FileGet in Binary mode):
     ''' an Object array of 101 slots holding the overview at the .tkcn slot numbers (20 建物名称, 21 所在地,
     ''' 30 YaneSyurui, 31 Kaidate, 32 柱間寸法, 40 to 42 階高), then LineCount (Integer), then CadData
     ''' whole. Rows 1 to LineCount: column 0 the kind (4 wall, 74 hanging wall, 75 waist wall, 6 column),

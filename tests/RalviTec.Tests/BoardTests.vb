@@ -250,10 +250,8 @@ Public Class BoardTests
     End Sub
     ''' <summary>A left click released at the board pixel that shows model point (x, y).</summary>
     Friend Shared Sub ClickAt(m As maincad, x As Double, y As Double, Optional button As MouseButtons = MouseButtons.Left)
-        Dim w = Int(m.main_bord.Width / Module1.scaleFactor), h = Int(m.main_bord.Height / Module1.scaleFactor)
-        Dim px = CInt((x - Int(-w / 2 - w * Module1.GentenX)) * Module1.scaleFactor)
-        Dim py = CInt((Int(h / 2 + h * Module1.GentenY) - y) * Module1.scaleFactor)
-        Answering(Sub() CallPrivate(m.main_bord, "OnMouseUp", New MouseEventArgs(button, 1, px, py, 0)))
+        Dim p = Pix(m, x, y)
+        Answering(Sub() CallPrivate(m.main_bord, "OnMouseUp", New MouseEventArgs(button, 1, p.X, p.Y, 0)))
     End Sub
 
     <Fact>
@@ -275,16 +273,6 @@ Public Class BoardTests
         Assert.False(Module1.drawFlag)
         Assert.True(m.ToolStrip1.Enabled)
         Assert.True(m.ToolStrip戻る.Enabled)
-
-        ' Enter in a box does the same; all-empty boxes store nothing.
-        ClickAt(m, 0, 0)
-        Answering(Sub() CallPrivate(m.Text属性移動Ｙ, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
-        Assert.Equal(1, Module1.HojosenCount)
-        m.Text属性移動Ｙ.Text = "910"
-        Answering(Sub() CallPrivate(m.Text属性移動Ｙ, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
-        Answering(Sub() CallPrivate(m.Text属性移動Ｙ, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
-        Assert.Equal(2, Module1.HojosenCount)
-        Assert.Equal({0.0, 0.0, 0.0, 910.0}, {CDbl(Module1.HojosenData(1, 1)), CDbl(Module1.HojosenData(1, 2)), CDbl(Module1.HojosenData(1, 4)), CDbl(Module1.HojosenData(1, 5))})
         CloseMain()
     End Sub
 End Class

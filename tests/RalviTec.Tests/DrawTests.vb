@@ -36,6 +36,7 @@ Public Class DrawTests
             End If
         Catch ex As ArgumentException
         End Try
+        Assert.Equal(text, c.Text)
     End Sub
 
     ''' <summary>Clicks toolbar buttons and radios in turn, answering any box.</summary>
@@ -51,10 +52,8 @@ Public Class DrawTests
 
     ''' <summary>Raises main_bord's mouse event kind ("MouseDown", ...) at model point (x, y).</summary>
     Private Shared Sub Raise(m As maincad, kind As String, b As MouseButtons, x As Double, y As Double)
-        Dim sf = Module1.scaleFactor
-        Dim w As Integer = Int(m.main_bord.Width / sf), h As Integer = Int(m.main_bord.Height / sf)
-        Dim xl As Integer = Int(-w / 2 - w * Module1.GentenX), yl As Integer = Int(h / 2 + h * Module1.GentenY)
-        Dim e As New MouseEventArgs(b, If(kind = "MouseMove", 0, 1), CInt((x - xl) * sf), CInt((yl - y) * sf), 0)
+        Dim p = Pix(m, x, y)
+        Dim e As New MouseEventArgs(b, If(kind = "MouseMove", 0, 1), p.X, p.Y, 0)
         GetType(Control).GetMethod("On" & kind, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.main_bord, {e})
     End Sub
 
@@ -226,22 +225,6 @@ Public Class DrawTests
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Assert.Equal(first, GetType(maincad).GetField("ptTotyu", flags).GetValue(m))
         Assert.Equal(0, GetType(maincad).GetField("KakudaiKaisu", flags).GetValue(m))
-        CloseMain()
-    End Sub
-
-    <Fact>
-    Public Sub 初期値一括変更_splits_window_frame_sizes_and_gives_sills_their_ID()
-        Dim m = Board()
-        Module1.Kabe1Data(0, 14) = 3 : Module1.Kabe1Count = 1
-        Module1.OukaZaiData(0, 0) = 1 : Module1.OukaZaiData(1, 0) = 2 : Module1.OukaZaiCount = 2
-        Use(m.ToolStrip概要)
-        m.TabControl1.SelectedIndex = 1
-        Application.DoEvents()
-        Answering(Sub() m.Button既読初期値一括変更.PerformClick())
-        Assert.True(Saw("終了しました"))
-        Assert.Equal("105,120", Module1.Kabe1Data(0, 10) & "," & Module1.Kabe1Data(0, 11))
-        Assert.Equal("101  E75", Module1.OukaZaiData(0, 11))
-        Assert.Equal("102  E120", Module1.OukaZaiData(1, 11))
         CloseMain()
     End Sub
 End Class

@@ -4,14 +4,6 @@ Imports System.Reflection
 
 Public Class EditTests
 
-    ''' <summary>Pixel on main_bord of the model point (x, y), as main_bord_MouseDown converts back.</summary>
-    Private Shared Function Pix(m As maincad, x As Double, y As Double) As System.Drawing.Point
-        Dim sf = Module1.scaleFactor
-        Dim w = Int(m.main_bord.Width / sf), h = Int(m.main_bord.Height / sf)
-        Dim xl = Int(-w / 2 - w * Module1.GentenX), yl = Int(h / 2 + h * Module1.GentenY)
-        Return New System.Drawing.Point(CInt((x - xl) * sf), CInt((yl - y) * sf))
-    End Function
-
     ''' <summary>Raises main_bord's MouseDown, MouseMove or MouseUp at model point (x, y).</summary>
     Private Shared Sub Mouse(m As maincad, what As String, b As MouseButtons, x As Double, y As Double)
         Dim p = Pix(m, x, y)

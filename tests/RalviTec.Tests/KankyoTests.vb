@@ -60,7 +60,7 @@ Public Class KankyoTests
     End Sub
 
     <Fact>
-    Public Sub Closing_re_enables_what_the_menu_disabled()
+    Public Sub Closing_re_enables_what_the_menu_disabled_and_編集_表示_only_with_the_board_in_view()
         Dim m = StartMain()
         Dim k = OpenKankyo(m)
         Assert.True(Module1.KankyoFormChk)
@@ -71,15 +71,22 @@ Public Class KankyoTests
 
         Assert.False(Module1.KankyoFormChk)
         Assert.False(Module1.KankyoChk)
-        For Each item In {m.ファイルToolStripMenuItem, m.編集ToolStripMenuItem, m.表示ToolStripMenuItem, m.環境設定ToolStripMenuItem, m.ヘルプToolStripMenuItem}
+        For Each item In {m.ファイルToolStripMenuItem, m.環境設定ToolStripMenuItem, m.ヘルプToolStripMenuItem}
             Assert.True(item.Enabled, item.Name)
         Next
+        Assert.False(m.編集ToolStripMenuItem.Enabled)
+        Assert.False(m.表示ToolStripMenuItem.Enabled)
         Assert.Equal(Module1.KOJIFOLDACount > 0, m.読込履歴ToolStripMenuItem.Enabled)
         For Each c As Control In {m.Panel入力状態, m.GroupBox1, m.GroupBox2, m.ToolStrip1, m.Panel座標面積, m.main_bord, m.TabControl1}
             Assert.True(c.Enabled, c.Name)
         Next
         Assert.Equal(m.Combo接合部ＩＤ一覧.Visible, m.Combo接合部ＩＤ一覧.Enabled)
         Assert.Equal(m.Combo接合部ＩＤ一覧.Visible, m.Button部材初期値.Enabled)
+
+        Answering(Sub() m.ToolStrip１階.PerformClick())
+        OpenKankyo(m).Close()
+        Assert.True(m.編集ToolStripMenuItem.Enabled)
+        Assert.True(m.表示ToolStripMenuItem.Enabled)
         CloseMain()
     End Sub
 

@@ -6,9 +6,7 @@ Public Class OffsetTests
 
     ''' <summary>A left drag on main_bord from model point (x1, y1) to (x2, y2), as Windows Forms raises it.</summary>
     Private Shared Sub Drag(m As maincad, x1 As Double, y1 As Double, x2 As Double, y2 As Double)
-        Dim w = Int(m.main_bord.Width / Module1.scaleFactor), h = Int(m.main_bord.Height / Module1.scaleFactor)
-        Dim at = Function(x As Double, y As Double) New MouseEventArgs(MouseButtons.Left, 1,
-            CInt((x - Int(-w / 2 - w * Module1.GentenX)) * Module1.scaleFactor), CInt((Int(h / 2 + h * Module1.GentenY) - y) * Module1.scaleFactor), 0)
+        Dim at = Function(x As Double, y As Double) New MouseEventArgs(MouseButtons.Left, 1, Pix(m, x, y).X, Pix(m, x, y).Y, 0)
         Answering(Sub()
                       CallPrivate(m.main_bord, "OnMouseDown", at(x1, y1))
                       CallPrivate(m.main_bord, "OnMouseMove", at(x2, y2))

@@ -66,6 +66,14 @@ Public Module Ui
         Boxes.Clear()
     End Sub
 
+    ''' <summary>Pixel on main_bord of the model point (x, y), as main_bord_MouseDown converts back.</summary>
+    Public Function Pix(m As maincad, x As Double, y As Double) As System.Drawing.Point
+        Dim sf = Module1.scaleFactor
+        Dim w = Int(m.main_bord.Width / sf), h = Int(m.main_bord.Height / sf)
+        Dim xl = Int(-w / 2 - w * Module1.GentenX), yl = Int(h / 2 + h * Module1.GentenY)
+        Return New System.Drawing.Point(CInt((x - xl) * sf), CInt((yl - y) * sf))
+    End Function
+
     ''' <summary>Calls a member of the form that is not public.</summary>
     Public Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
         Dim mi = target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
