@@ -230,17 +230,17 @@ Partial Module Module1
                         End If
                         ' Parallel means the slopes agree within 0.001, an absolute limit.
                         If a >= b - 0.001 And a <= b + 0.001 Then
-                            If CadData(i, 1) >= CadData(j, 1) + SakuzuGosa And CadData(i, 1) <= CadData(j, 3) - SakuzuGosa Then
+                            If CadData(i, 1) >= Math.Min(CadData(j, 1), CadData(j, 3)) + SakuzuGosa And CadData(i, 1) <= Math.Max(CadData(j, 1), CadData(j, 3)) - SakuzuGosa Then
                                 ' The end of i must also lie on j's line, within the tolerance in
                                 ' y, so that parallel but offset walls are not reported.
                                 If CadData(i, 2) >= (CadData(i, 1) - CadData(j, 1)) * b + CadData(j, 2) - SakuzuGosa And CadData(i, 2) <= (CadData(i, 1) - CadData(j, 1)) * b + CadData(j, 2) + SakuzuGosa Then
                                     GoTo KabeSeiri3_Error
                                 End If
-                            ElseIf CadData(i, 3) >= CadData(j, 1) + SakuzuGosa And CadData(i, 3) <= CadData(j, 3) - SakuzuGosa Then
+                            ElseIf CadData(i, 3) >= Math.Min(CadData(j, 1), CadData(j, 3)) + SakuzuGosa And CadData(i, 3) <= Math.Max(CadData(j, 1), CadData(j, 3)) - SakuzuGosa Then
                                 If CadData(i, 4) >= (CadData(i, 3) - CadData(j, 1)) * b + CadData(j, 2) - SakuzuGosa And CadData(i, 4) <= (CadData(i, 3) - CadData(j, 1)) * b + CadData(j, 2) + SakuzuGosa Then
                                     GoTo KabeSeiri3_Error
                                 End If
-                            ElseIf CadData(j, 1) >= CadData(i, 1) - SakuzuGosa And CadData(j, 1) <= CadData(i, 3) + SakuzuGosa And CadData(j, 3) >= CadData(i, 1) - SakuzuGosa And CadData(j, 3) <= CadData(i, 3) + SakuzuGosa Then
+                            ElseIf CadData(j, 1) >= Math.Min(CadData(i, 1), CadData(i, 3)) - SakuzuGosa And CadData(j, 1) <= Math.Max(CadData(i, 1), CadData(i, 3)) + SakuzuGosa And CadData(j, 3) >= Math.Min(CadData(i, 1), CadData(i, 3)) - SakuzuGosa And CadData(j, 3) <= Math.Max(CadData(i, 1), CadData(i, 3)) + SakuzuGosa Then
                                 If CadData(j, 2) >= (CadData(j, 1) - CadData(i, 1)) * a + CadData(i, 2) - SakuzuGosa And CadData(j, 2) <= (CadData(j, 1) - CadData(i, 1)) * a + CadData(i, 2) + SakuzuGosa Then
                                     GoTo KabeSeiri3_Error
                                 End If
