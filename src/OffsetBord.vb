@@ -118,8 +118,8 @@ Public Class OffsetBord
         End If
 
 
-        KoFormSettei(5, 0) = Me.Left
-        KoFormSettei(5, 1) = Me.Top
+        KoFormSettei(8, 0) = Me.Left
+        KoFormSettei(8, 1) = Me.Top
 
     End Sub
 
