@@ -35,10 +35,10 @@ Partial Public Class maincad
             ' The new end point is the start point shifted by the typed offset.
             PX3 = PX1 + WX
             PY3 = PY1 + WY
-            ' The check is for exact equality, so this branch stores at most 199 lines (indices 0
-            ' to 198). When the limit is reached, the panel closes, drawing stops and the screen
-            ' is redrawn before leaving.
-            If HojosenCount = 199 Then
+            ' The check also catches a count already past the limit, so this branch stores no row
+            ' at index 199 or above. When the limit is reached, the panel closes, drawing stops and
+            ' the screen is redrawn before leaving.
+            If HojosenCount >= 199 Then
                 MessageBox.Show("ＤＡＴＡが、許容値に達しています。", "作図不能", MessageBoxButtons.OK,
                                     MessageBoxIcon.Exclamation)
                 ToolStrip1.Enabled = True

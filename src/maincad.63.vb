@@ -46,9 +46,10 @@ Partial Public Class maincad
 
             ' PX3, PY3 become the end point: the start point shifted by the typed offset.
             PX3 = PX1 + WX : PY3 = PY1 + WY
-            ' The check comes before any write, so this branch adds rows only up to index 198. On
-            ' refusal the panel is closed and the screen redrawn, just as on success.
-            If HojosenCount = 199 Then
+            ' The check comes before any write and also catches a count already past the limit,
+            ' so this branch adds rows only up to index 198. On refusal the panel is closed and
+            ' the screen redrawn, just as on success.
+            If HojosenCount >= 199 Then
                 System.Windows.Forms.MessageBox.Show("ＤＡＴＡが、許容値に達しています。", "作図不能", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
                 ToolStrip1.Enabled = True
                 Panel属性移動.Visible = False

@@ -327,7 +327,7 @@ Partial Public Class maincad
                 WorkLine = HeikoWorkLine
                 HeikoHukusya()
                 If CopyMoveChk = 0 Then
-                    If HojosenCount = 199 Then
+                    If HojosenCount >= 199 Then
                         MessageBox.Show("ＤＡＴＡが、許容値に達しています。", "作図不能", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
