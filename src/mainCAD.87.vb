@@ -75,7 +75,7 @@ Partial Public Class maincad
                     crossFlag = 0
 
                     '交点
-                    If Kabe1Count <= 0 Then
+                    If Kabe1Count <> 0 Then
                         For crossNum = 0 To Kabe1Count - 1
                             If Kabe1Data(crossNum, 0) = antiKaidateNum And Val(Kabe1Data(crossNum, 14)) > 1 And _
                             KabetyoData(i, 2) - SakuzuGosa <= Kabe1Data(crossNum, 2) And KabetyoData(i, 2) + SakuzuGosa >= Kabe1Data(crossNum, 2) And _
@@ -242,7 +242,7 @@ Partial Public Class maincad
                     crossFlag = 0
 
                     '交点
-                    If Kabe1Count <= 0 Then
+                    If Kabe1Count <> 0 Then
                         For crossNum = 0 To Kabe1Count - 1
                             If Kabe1Data(crossNum, 0) = antiKaidateNum And Val(Kabe1Data(crossNum, 14)) > 1 And _
                             KabetyoData(i, 1) - SakuzuGosa <= Kabe1Data(crossNum, 1) And KabetyoData(i, 1) + SakuzuGosa >= Kabe1Data(crossNum, 1) And _
@@ -269,7 +269,7 @@ Partial Public Class maincad
                     End If
 
                     '壁(差し筋)
-                    If Kabe2Count <= 0 Then
+                    If Kabe2Count <> 0 Then
                         For crossNum = 0 To Kabe2Count - 1
                             If Kabe2Data(crossNum, 0) = antiKaidateNum And Val(Kabe2Data(crossNum, 14)) > 1 And _
                             KabetyoData(i, 1) - SakuzuGosa <= Kabe2Data(crossNum, 1) And KabetyoData(i, 1) + SakuzuGosa >= Kabe2Data(crossNum, 1) And _
@@ -323,7 +323,7 @@ Partial Public Class maincad
                     End If
 
                     '壁(控柱CH)内側
-                    If Kabe3Count <= 0 Then
+                    If Kabe3Count <> 0 Then
                         For crossNum = 0 To Kabe3Count - 1
                             If Kabe3Data(crossNum, 0) = antiKaidateNum And Val(Kabe3Data(crossNum, 14)) > 1 And _
                             KabetyoData(i, 1) - SakuzuGosa <= Kabe3Data(crossNum, 1) And KabetyoData(i, 1) + SakuzuGosa >= Kabe3Data(crossNum, 1) And _
@@ -411,7 +411,7 @@ Partial Public Class maincad
                         '交点
 
 
-                        If Kabe1Count <= 0 Then
+                        If Kabe1Count <> 0 Then
                             For crossNum = 0 To Kabe1Count - 1
                                 If Kabe1Data(crossNum, 0) = antiKaidateNum And Val(Kabe1Data(crossNum, 14)) > 1 Then
 
@@ -433,7 +433,7 @@ Partial Public Class maincad
                                         Re_joint_node(2) - SakuzuGosa <= crossKb_node(5) And Re_joint_node(5) + SakuzuGosa >= crossKb_node(5) Then
 
                                             '上線の傾き
-                                            rangeAngle = Fix((Val(Re_joint_node(4)) - Val(Re_joint_node(1))) * 1000 / (Val(Re_joint_node(5)) - Val(Re_joint_node(2)))) / 1000
+                                            rangeAngle = Fix((Val(Re_joint_node(5)) - Val(Re_joint_node(2))) * 1000 / (Val(Re_joint_node(4)) - Val(Re_joint_node(1)))) / 1000
 
                                             If Val(crossKb_node(1)) >= Val(Re_joint_node(1)) - SakuzuGosa And Val(crossKb_node(1)) <= Val(Re_joint_node(1)) + SakuzuGosa And _
                                             Val(crossKb_node(2)) >= Val(Re_joint_node(2)) - SakuzuGosa And Val(crossKb_node(2)) <= Val(Re_joint_node(2)) + SakuzuGosa Then
@@ -488,7 +488,7 @@ Partial Public Class maincad
                         End If
 
                         '壁(差し筋)
-                        If Kabe2Count <= 0 Then
+                        If Kabe2Count <> 0 Then
                             For crossNum = 0 To Kabe2Count - 1
                                 If Kabe2Data(crossNum, 0) = antiKaidateNum And Val(Kabe2Data(crossNum, 14)) > 1 Then
                                     If Abs(Kabe2Data(crossNum, 4) - Kabe2Data(crossNum, 1)) >= Abs(Kabe2Data(crossNum, 5) - Kabe2Data(crossNum, 2)) Then
@@ -509,7 +509,7 @@ Partial Public Class maincad
                                         Re_joint_node(2) - SakuzuGosa <= crossKb_node(5) And Re_joint_node(5) + SakuzuGosa >= crossKb_node(5) Then
 
                                             '上線の傾き
-                                            rangeAngle = Fix((Val(Re_joint_node(4)) - Val(Re_joint_node(1))) * 1000 / (Val(Re_joint_node(5)) - Val(Re_joint_node(2)))) / 1000
+                                            rangeAngle = Fix((Val(Re_joint_node(5)) - Val(Re_joint_node(2))) * 1000 / (Val(Re_joint_node(4)) - Val(Re_joint_node(1)))) / 1000
 
                                             If Val(crossKb_node(1)) >= Val(Re_joint_node(1)) - SakuzuGosa And Val(crossKb_node(1)) <= Val(Re_joint_node(1)) + SakuzuGosa And _
                                             Val(crossKb_node(2)) >= Val(Re_joint_node(2)) - SakuzuGosa And Val(crossKb_node(2)) <= Val(Re_joint_node(2)) + SakuzuGosa Then
@@ -556,14 +556,14 @@ Partial Public Class maincad
                                                 touchFlag = False
                                                 For i1 = 0 To Kabe1Count - 1
                                                     If Kabe1Data(i1, 0) = antiKaidateNum Then
-                                                        If Kabe1Data(crossNum, 1) < Kabe1Data(crossNum, 4) Then
-                                                            If crossKb_node(1) = Kabe1Data(crossNum, 1) And crossKb_node(2) = Kabe1Data(crossNum, 2) And _
-                                                            crossKb_node(4) = Kabe1Data(crossNum, 4) And crossKb_node(5) = Kabe1Data(crossNum, 5) Then
+                                                        If Kabe1Data(i1, 1) < Kabe1Data(i1, 4) Then
+                                                            If crossKb_node(1) = Kabe1Data(i1, 1) And crossKb_node(2) = Kabe1Data(i1, 2) And _
+                                                            crossKb_node(4) = Kabe1Data(i1, 4) And crossKb_node(5) = Kabe1Data(i1, 5) Then
                                                                 touchFlag = True
                                                                 Exit For
                                                             End If
-                                                        ElseIf crossKb_node(1) = Kabe1Data(crossNum, 4) And crossKb_node(2) = Kabe1Data(crossNum, 5) And _
-                                                        crossKb_node(4) = Kabe1Data(crossNum, 1) And crossKb_node(5) = Kabe1Data(crossNum, 2) Then
+                                                        ElseIf crossKb_node(1) = Kabe1Data(i1, 4) And crossKb_node(2) = Kabe1Data(i1, 5) And _
+                                                        crossKb_node(4) = Kabe1Data(i1, 1) And crossKb_node(5) = Kabe1Data(i1, 2) Then
                                                             touchFlag = True
                                                             Exit For
                                                         End If
@@ -582,7 +582,7 @@ Partial Public Class maincad
 
 
                         '壁(控柱CH)内側
-                        If Kabe3Count <= 0 Then
+                        If Kabe3Count <> 0 Then
                             For crossNum = 0 To Kabe3Count - 1
                                 If Kabe3Data(crossNum, 0) = antiKaidateNum And Val(Kabe3Data(crossNum, 14)) > 1 Then
                                     If Abs(Kabe3Data(crossNum, 4) - Kabe3Data(crossNum, 1)) >= Abs(Kabe3Data(crossNum, 5) - Kabe3Data(crossNum, 2)) Then
@@ -602,7 +602,7 @@ Partial Public Class maincad
                                         Re_joint_node(2) - SakuzuGosa <= crossKb_node(5) And Re_joint_node(5) + SakuzuGosa >= crossKb_node(5) Then
 
                                             '上線の傾き
-                                            rangeAngle = Fix((Val(Re_joint_node(4)) - Val(Re_joint_node(1))) * 1000 / (Val(Re_joint_node(5)) - Val(Re_joint_node(2)))) / 1000
+                                            rangeAngle = Fix((Val(Re_joint_node(5)) - Val(Re_joint_node(2))) * 1000 / (Val(Re_joint_node(4)) - Val(Re_joint_node(1)))) / 1000
 
                                             If Val(crossKb_node(1)) >= Val(Re_joint_node(1)) - SakuzuGosa And Val(crossKb_node(1)) <= Val(Re_joint_node(1)) + SakuzuGosa And _
                                             Val(crossKb_node(2)) >= Val(Re_joint_node(2)) - SakuzuGosa And Val(crossKb_node(2)) <= Val(Re_joint_node(2)) + SakuzuGosa Then
@@ -648,14 +648,14 @@ Partial Public Class maincad
                                                 touchFlag = False
                                                 For i1 = 0 To Kabe1Count - 1
                                                     If Kabe1Data(i1, 0) = antiKaidateNum Then
-                                                        If Kabe1Data(crossNum, 1) < Kabe1Data(crossNum, 4) Then
-                                                            If crossKb_node(1) = Kabe1Data(crossNum, 1) And crossKb_node(2) = Kabe1Data(crossNum, 2) And _
-                                                            crossKb_node(4) = Kabe1Data(crossNum, 4) And crossKb_node(5) = Kabe1Data(crossNum, 5) Then
+                                                        If Kabe1Data(i1, 1) < Kabe1Data(i1, 4) Then
+                                                            If crossKb_node(1) = Kabe1Data(i1, 1) And crossKb_node(2) = Kabe1Data(i1, 2) And _
+                                                            crossKb_node(4) = Kabe1Data(i1, 4) And crossKb_node(5) = Kabe1Data(i1, 5) Then
                                                                 touchFlag = True
                                                                 Exit For
                                                             End If
-                                                        ElseIf crossKb_node(1) = Kabe1Data(crossNum, 4) And crossKb_node(2) = Kabe1Data(crossNum, 5) And _
-                                                        crossKb_node(4) = Kabe1Data(crossNum, 1) And crossKb_node(5) = Kabe1Data(crossNum, 2) Then
+                                                        ElseIf crossKb_node(1) = Kabe1Data(i1, 4) And crossKb_node(2) = Kabe1Data(i1, 5) And _
+                                                        crossKb_node(4) = Kabe1Data(i1, 1) And crossKb_node(5) = Kabe1Data(i1, 2) Then
                                                             touchFlag = True
                                                             Exit For
                                                         End If
@@ -664,14 +664,14 @@ Partial Public Class maincad
                                                 If Not touchFlag Then
                                                     For i1 = 0 To Kabe2Count - 1
                                                         If Kabe2Data(i1, 0) = antiKaidateNum Then
-                                                            If Kabe2Data(crossNum, 1) < Kabe2Data(crossNum, 4) Then
-                                                                If crossKb_node(1) = Kabe2Data(crossNum, 1) And crossKb_node(2) = Kabe2Data(crossNum, 2) And _
-                                                                crossKb_node(4) = Kabe2Data(crossNum, 4) And crossKb_node(5) = Kabe2Data(crossNum, 5) Then
+                                                            If Kabe2Data(i1, 1) < Kabe2Data(i1, 4) Then
+                                                                If crossKb_node(1) = Kabe2Data(i1, 1) And crossKb_node(2) = Kabe2Data(i1, 2) And _
+                                                                crossKb_node(4) = Kabe2Data(i1, 4) And crossKb_node(5) = Kabe2Data(i1, 5) Then
                                                                     touchFlag = True
                                                                     Exit For
                                                                 End If
-                                                            ElseIf crossKb_node(1) = Kabe2Data(crossNum, 4) And crossKb_node(2) = Kabe2Data(crossNum, 5) And _
-                                                            crossKb_node(4) = Kabe2Data(crossNum, 1) And crossKb_node(5) = Kabe2Data(crossNum, 2) Then
+                                                            ElseIf crossKb_node(1) = Kabe2Data(i1, 4) And crossKb_node(2) = Kabe2Data(i1, 5) And _
+                                                            crossKb_node(4) = Kabe2Data(i1, 1) And crossKb_node(5) = Kabe2Data(i1, 2) Then
                                                                 touchFlag = True
                                                                 Exit For
                                                             End If
@@ -705,7 +705,7 @@ Partial Public Class maincad
 
                         crossFlag = 0
                         '交点
-                        If Kabe1Count <= 0 Then
+                        If Kabe1Count <> 0 Then
                             For crossNum = 0 To Kabe1Count - 1
                                 If Kabe1Data(crossNum, 0) = antiKaidateNum And Val(Kabe1Data(crossNum, 14)) > 1 Then
 
@@ -779,7 +779,7 @@ Partial Public Class maincad
                         End If
 
                         '壁(差し筋)
-                        If Kabe2Count <= 0 Then
+                        If Kabe2Count <> 0 Then
                             For crossNum = 0 To Kabe2Count - 1
                                 If Kabe2Data(crossNum, 0) = antiKaidateNum And Val(Kabe2Data(crossNum, 14)) > 1 Then
 
@@ -842,14 +842,14 @@ Partial Public Class maincad
                                                 touchFlag = False
                                                 For i1 = 0 To Kabe1Count - 1
                                                     If Kabe1Data(i1, 0) = antiKaidateNum Then
-                                                        If Kabe1Data(crossNum, 1) < Kabe1Data(crossNum, 4) Then
-                                                            If crossKb_node(1) = Kabe1Data(crossNum, 1) And crossKb_node(2) = Kabe1Data(crossNum, 2) And _
-                                                            crossKb_node(4) = Kabe1Data(crossNum, 4) And crossKb_node(5) = Kabe1Data(crossNum, 5) Then
+                                                        If Kabe1Data(i1, 1) < Kabe1Data(i1, 4) Then
+                                                            If crossKb_node(1) = Kabe1Data(i1, 1) And crossKb_node(2) = Kabe1Data(i1, 2) And _
+                                                            crossKb_node(4) = Kabe1Data(i1, 4) And crossKb_node(5) = Kabe1Data(i1, 5) Then
                                                                 touchFlag = True
                                                                 Exit For
                                                             End If
-                                                        ElseIf crossKb_node(1) = Kabe1Data(crossNum, 4) And crossKb_node(2) = Kabe1Data(crossNum, 5) And _
-                                                        crossKb_node(4) = Kabe1Data(crossNum, 1) And crossKb_node(5) = Kabe1Data(crossNum, 2) Then
+                                                        ElseIf crossKb_node(1) = Kabe1Data(i1, 4) And crossKb_node(2) = Kabe1Data(i1, 5) And _
+                                                        crossKb_node(4) = Kabe1Data(i1, 1) And crossKb_node(5) = Kabe1Data(i1, 2) Then
                                                             touchFlag = True
                                                             Exit For
                                                         End If
@@ -867,7 +867,7 @@ Partial Public Class maincad
                         End If
 
                         '壁(控柱CH)内側
-                        If Kabe3Count <= 0 Then
+                        If Kabe3Count <> 0 Then
                             For crossNum = 0 To Kabe3Count - 1
                                 If Kabe3Data(crossNum, 0) = antiKaidateNum And Val(Kabe3Data(crossNum, 14)) > 1 Then
                                     If Abs(Kabe3Data(crossNum, 4) - Kabe3Data(crossNum, 1)) < Abs(Kabe3Data(crossNum, 5) - Kabe3Data(crossNum, 2)) Then
@@ -927,30 +927,30 @@ Partial Public Class maincad
                                                 touchFlag = False
                                                 For i1 = 0 To Kabe1Count - 1
                                                     If Kabe1Data(i1, 0) = antiKaidateNum Then
-                                                        If Kabe1Data(crossNum, 1) < Kabe1Data(crossNum, 4) Then
-                                                            If crossKb_node(1) = Kabe1Data(crossNum, 1) And crossKb_node(2) = Kabe1Data(crossNum, 2) And _
-                                                            crossKb_node(4) = Kabe1Data(crossNum, 4) And crossKb_node(5) = Kabe1Data(crossNum, 5) Then
+                                                        If Kabe1Data(i1, 1) < Kabe1Data(i1, 4) Then
+                                                            If crossKb_node(1) = Kabe1Data(i1, 1) And crossKb_node(2) = Kabe1Data(i1, 2) And _
+                                                            crossKb_node(4) = Kabe1Data(i1, 4) And crossKb_node(5) = Kabe1Data(i1, 5) Then
                                                                 touchFlag = True
                                                                 Exit For
                                                             End If
-                                                        ElseIf crossKb_node(1) = Kabe1Data(crossNum, 4) And crossKb_node(2) = Kabe1Data(crossNum, 5) And _
-                                                        crossKb_node(4) = Kabe1Data(crossNum, 1) And crossKb_node(5) = Kabe1Data(crossNum, 2) Then
+                                                        ElseIf crossKb_node(1) = Kabe1Data(i1, 4) And crossKb_node(2) = Kabe1Data(i1, 5) And _
+                                                        crossKb_node(4) = Kabe1Data(i1, 1) And crossKb_node(5) = Kabe1Data(i1, 2) Then
                                                             touchFlag = True
                                                             Exit For
                                                         End If
                                                     End If
                                                 Next
                                                 If Not touchFlag Then
-                                                    For i1 = 0 To Kabe1Count - 1
-                                                        If Kabe1Data(i1, 0) = antiKaidateNum Then
-                                                            If Kabe1Data(crossNum, 1) < Kabe1Data(crossNum, 4) Then
-                                                                If crossKb_node(1) = Kabe1Data(crossNum, 1) And crossKb_node(2) = Kabe1Data(crossNum, 2) And _
-                                                                crossKb_node(4) = Kabe1Data(crossNum, 4) And crossKb_node(5) = Kabe1Data(crossNum, 5) Then
+                                                    For i1 = 0 To Kabe2Count - 1
+                                                        If Kabe2Data(i1, 0) = antiKaidateNum Then
+                                                            If Kabe2Data(i1, 1) < Kabe2Data(i1, 4) Then
+                                                                If crossKb_node(1) = Kabe2Data(i1, 1) And crossKb_node(2) = Kabe2Data(i1, 2) And _
+                                                                crossKb_node(4) = Kabe2Data(i1, 4) And crossKb_node(5) = Kabe2Data(i1, 5) Then
                                                                     touchFlag = True
                                                                     Exit For
                                                                 End If
-                                                            ElseIf crossKb_node(1) = Kabe1Data(crossNum, 4) And crossKb_node(2) = Kabe1Data(crossNum, 5) And _
-                                                            crossKb_node(4) = Kabe1Data(crossNum, 1) And crossKb_node(5) = Kabe1Data(crossNum, 2) Then
+                                                            ElseIf crossKb_node(1) = Kabe2Data(i1, 4) And crossKb_node(2) = Kabe2Data(i1, 5) And _
+                                                            crossKb_node(4) = Kabe2Data(i1, 1) And crossKb_node(5) = Kabe2Data(i1, 2) Then
                                                                 touchFlag = True
                                                                 Exit For
                                                             End If
