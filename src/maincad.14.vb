@@ -271,6 +271,7 @@ Partial Public Class maincad
         Dim X As Integer, Y As Integer, X1 As Integer, Y1 As Integer  '座標値
         Dim X2 As Object, Y2 As Object
 
+        If gMove IsNot Nothing Then gMove.Dispose()
         gMove = main_bord.CreateGraphics
 
 

@@ -6,6 +6,7 @@ Partial Public Class maincad
 
     Private Sub main_bord_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles main_bord.MouseDown
 
+        If gM IsNot Nothing Then gM.Dispose()
         gM = main_bord.CreateGraphics()
         w = main_bord.Width
         h = main_bord.Height
