@@ -266,9 +266,11 @@ Partial Public Class maincad
         End If
 
 
-        If KankyoSettei(100) = "" Or KankyoSettei(100) = "1" Or KankyoSettei(100) = "2" Or KankyoSettei(100) = "3" Or KankyoSettei(100) = "8" Then
+        If KankyoSettei(100) = "" Or KankyoSettei(100) = "1" Or KankyoSettei(100) = "2" Or KankyoSettei(100) = "3" Then
             ParmRead = 7
             KankyoSettei(100) = "7"
+        ElseIf KankyoSettei(100) = "8" Then
+            ParmRead = 8
         ElseIf KankyoSettei(100) = "7" Then
             If MessageBox.Show("現在のパラメータファイルは、435用を" & vbCr & _
                               "使用する事になっています。" & vbCr & vbCr & _

@@ -36,11 +36,11 @@ Public Class ParamTests
 
     <Fact>
     Public Sub At_start_the_pick_lists_come_from_the_parameter_file()
-        ' With no settings file the program starts on ParmRead 7, the 435 file.
-        WithFiles({"parm.csv", "parm435.csv"},
+        ' With no settings file the program starts on ParmRead 8, the 514 file its defaults name.
+        WithFiles({"parm.csv", "parm514.csv"},
             Sub()
                 Dim m = StartMain()
-                Assert.Equal(7, Module1.ParmRead)
+                Assert.Equal(8, Module1.ParmRead)
                 Assert.False(Saw("読み込めません"))
                 ' Only the file's lines make these: the built-in lists have no 50073, no 5901 and more floors.
                 Assert.Equal({"500  合板W"}, Items(m.Combo床パラＩＤ))
@@ -57,11 +57,11 @@ Public Class ParamTests
 
     <Fact>
     Public Sub A_missing_chosen_file_is_reported_and_the_window_closes()
-        ' parm.csv present, so the lists are to come from a file; parm435.csv, the one ParmRead names, is absent.
+        ' parm.csv present, so the lists are to come from a file; parm514.csv, the one ParmRead names, is absent.
         WithFiles({"parm.csv"},
             Sub()
                 Dim m = StartMain()
-                Assert.True(Saw("注意|パラメータファイル「parm435.csv」が読み込めません。"))
+                Assert.True(Saw("注意|パラメータファイル「parm514.csv」が読み込めません。"))
                 Assert.True(CBool(GetType(maincad).GetField("ParaChk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m)))
                 Assert.True(m.IsDisposed OrElse Not m.Visible)
                 Assert.Empty(m.Combo柱パラＩＤ.Items)
