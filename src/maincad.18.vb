@@ -89,6 +89,7 @@ Partial Public Class maincad
                                     , "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                             ' A forced open keeps the existing lock file and takes ownership of it
                             ' without rewriting it.
+                            旧ロック解放()
                             HAYAIMONOGATI = True
                             KanriPCname = YomikomiFileName
                         Else
@@ -108,6 +109,7 @@ Partial Public Class maincad
                               , "情報", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                         ' Read-only open: ownership stays False so this PC never deletes the other
                         ' PC's lock, though KanriPCname still names it.
+                        旧ロック解放()
                         HAYAIMONOGATI = False
                         KanriPCname = YomikomiFileName
                     Else
@@ -417,6 +419,19 @@ NoLoad:
         HeikoHukusyaChk = False
         Call RalviTec.OffsetBord.Close()
 
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the lock this PC holds (KanriPCname) before a lock of another file is taken over or
+    ''' only looked at, so the earlier design is not left locked.
+    ''' </summary>
+    Private Sub 旧ロック解放()
+        If HAYAIMONOGATI = True And LCase(KanriPCname) <> LCase(YomikomiFileName) Then
+            If Dir(KanriPCname, FileAttribute.Hidden) <> "" Then
+                SetAttr(KanriPCname, FileAttribute.Normal)
+                System.IO.File.Delete(KanriPCname)
+            End If
+        End If
     End Sub
 #End Region
 

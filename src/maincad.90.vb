@@ -169,6 +169,7 @@ Partial Public Class maincad
                                     MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                                     ' Forcing the load takes ownership of the existing lock, so it
                                     ' is deleted on the next open.
+                                    旧ロック解放()
                                     HAYAIMONOGATI = True
                                     KanriPCname = YomikomiFileName
                                 Else
@@ -209,6 +210,7 @@ Partial Public Class maincad
                                     ' Read-only open: HAYAIMONOGATI stays False so this PC does
                                     ' not delete the other PC's lock, while KanriPCname still
                                     ' records which lock applies.
+                                    旧ロック解放()
                                     HAYAIMONOGATI = False
                                     KanriPCname = YomikomiFileName
                                 Else
