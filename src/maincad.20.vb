@@ -60,7 +60,7 @@ Erorr1:
     Private Sub KohTenSerch()
 
         Dim i, j, LineCount As Integer
-        Dim LineData(2000, 8) As Object
+        Dim LineData(5000, 8) As Object
         Dim A1, B1, C1, D1, E1, F1, Tyokkei, Length, Length1, Length2, Length3, Length4 As Double
         ' These locals shadow the form fields of the same names, so building the crossing list
         ' never moves the cursor point WX, WY.
