@@ -163,6 +163,8 @@ Partial Public Class maincad
             For i = 0 To SujikaiCount - 1
                 SujikaiData(i, 19) = 0
             Next
+        ElseIf WorkSentakuSyile = 0 Or WorkSentakuSyile = 13 Then
+            YukaSentakuKaijo()
         End If
     End Sub
     Private Sub TenSentaku()
