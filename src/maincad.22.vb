@@ -37,9 +37,16 @@ Partial Public Class maincad
         g.ScaleTransform(1, -1)
 
         If WorkSentakuSyile = 0 Then
-            If YukaCount = 0 Then Exit Sub
+            If YukaCount = 0 Then
+                g.ScaleTransform(1, -1)
+                soridstr.Dispose()
+                sf.Dispose()
+                fnt.Dispose()
+                Exit Sub
+            End If
             For i = 0 To YukaCount - 1 Step 1
                 If YukaData(i, 0) = Kaisu Then
+                    soridstr.Dispose()
                     s2_2 = YukaData(i, 17)
                     ' Column 17 = "True" (case-sensitive) takes the label from column 18.
                     ' Otherwise the label is the column 7 text before its first space.
@@ -91,9 +98,16 @@ Partial Public Class maincad
                 End If
             Next
         ElseIf WorkSentakuSyile = 13 Then
-            If Yuka2Count = 0 Then Exit Sub
+            If Yuka2Count = 0 Then
+                g.ScaleTransform(1, -1)
+                soridstr.Dispose()
+                sf.Dispose()
+                fnt.Dispose()
+                Exit Sub
+            End If
             For i = 0 To Yuka2Count - 1 Step 1
                 If Yuka2Data(i, 0) = Kaisu Then
+                    soridstr.Dispose()
                     s2_2 = Yuka2Data(i, 17)
                     If s2_2 = "True" Then
                         If Val(Yuka2Data(i, 19)) = 5 Then
@@ -138,6 +152,9 @@ Partial Public Class maincad
             Next
         End If
         g.ScaleTransform(1, -1)
+        soridstr.Dispose()
+        sf.Dispose()
+        fnt.Dispose()
     End Sub
 
     ''' <summary>
@@ -158,7 +175,11 @@ Partial Public Class maincad
         soridstr = New SolidBrush(ColorTranslator.FromOle(RGB(245, 255, 255)))
 
         If WorkSentakuSyile = 0 Then
-            If YukaCount = 0 Then Exit Sub
+            If YukaCount = 0 Then
+                pn.Dispose()
+                soridstr.Dispose()
+                Exit Sub
+            End If
             For i = 0 To YukaCount - 1 Step 1
                 If YukaData(i, 0) = Kaisu Then
                     ' The rectangle is anchored at columns 1,2 while its size uses Abs. That
@@ -169,6 +190,8 @@ Partial Public Class maincad
                     r.Width = Int(Math.Abs(Val(YukaData(i, 1)) - Val(YukaData(i, 4))))
                     r.Height = Int(Math.Abs(Val(YukaData(i, 2)) - Val(YukaData(i, 5))))
                     s = YukaData(i, 17)
+                    soridstr.Dispose()
+                    pn.Dispose()
                     ' In this mode, column 17 = "True" panels get a lavender fill. In mode 13
                     ' every panel is pale yellow.
                     If s = "True" Then
@@ -191,6 +214,8 @@ Partial Public Class maincad
                     r.Height = Int(Math.Abs(Val(YukaData(i, 2)) - Val(YukaData(i, 5))))
 
                     If Val(YukaData(i, 19)) = 5 Then
+                        pn.Dispose()
+                        soridstr.Dispose()
                         pn = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
                         soridstr = New SolidBrush(ColorTranslator.FromOle(RGB(255, 204, 255)))
                         g.FillRectangle(soridstr, r)
@@ -201,7 +226,11 @@ Partial Public Class maincad
 
             Next
         ElseIf WorkSentakuSyile = 13 Then
-            If Yuka2Count = 0 Then Exit Sub
+            If Yuka2Count = 0 Then
+                pn.Dispose()
+                soridstr.Dispose()
+                Exit Sub
+            End If
             For i = 0 To Yuka2Count - 1 Step 1
                 If Yuka2Data(i, 0) = Kaisu Then
                     r.X = Int(Val(Yuka2Data(i, 1)))
@@ -209,6 +238,8 @@ Partial Public Class maincad
                     r.Width = Int(Math.Abs(Val(Yuka2Data(i, 1)) - Val(Yuka2Data(i, 4))))
                     r.Height = Int(Math.Abs(Val(Yuka2Data(i, 2)) - Val(Yuka2Data(i, 5))))
 
+                    soridstr.Dispose()
+                    pn.Dispose()
                     soridstr = New SolidBrush(ColorTranslator.FromOle(RGB(255, 255, 212)))
                     pn = New Pen(ColorTranslator.FromOle(RGB(0, 0, 255)))
                     g.FillRectangle(soridstr, r)
@@ -224,6 +255,8 @@ Partial Public Class maincad
                     r.Height = Int(Math.Abs(Val(Yuka2Data(i, 2)) - Val(Yuka2Data(i, 5))))
 
                     If Val(Yuka2Data(i, 19)) = 5 Then
+                        pn.Dispose()
+                        soridstr.Dispose()
                         pn = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
                         soridstr = New SolidBrush(ColorTranslator.FromOle(RGB(255, 204, 255)))
                         g.FillRectangle(soridstr, r)
@@ -234,6 +267,8 @@ Partial Public Class maincad
             Next
 
         End If
+        pn.Dispose()
+        soridstr.Dispose()
     End Sub
 
     ''' <summary>
@@ -266,6 +301,7 @@ Partial Public Class maincad
         If Yuka2Count <> 0 Then
             For i = 0 To Yuka2Count - 1 Step 1
                 If Yuka2Data(i, 0) = Kaisu Then
+                    pn.Dispose()
                     pn = New Pen(ColorTranslator.FromOle(RGB(255, 170, 0)))
                     pn.Width = 80
                     r(1) = Int(Val(Yuka2Data(i, 1)))
@@ -280,6 +316,7 @@ Partial Public Class maincad
 
                         s = Yuka2Data(i, 18)
 
+                        soridstr.Dispose()
                         soridstr = New SolidBrush(ColorTranslator.FromOle(RGB(0, 0, 0)))
 
                         ' The flip wraps only this label and is undone right after, so the
@@ -304,9 +341,16 @@ Partial Public Class maincad
 
         ' The Yuka2Data pass runs before this check, so those panels are still drawn when YukaData
         ' is empty.
-        If YukaCount = 0 Then Exit Sub
+        If YukaCount = 0 Then
+            pn.Dispose()
+            soridstr.Dispose()
+            sf.Dispose()
+            fnt.Dispose()
+            Exit Sub
+        End If
         For i = 0 To YukaCount - 1 Step 1
             If YukaData(i, 0) = Kaisu Then
+                pn.Dispose()
                 pn = New Pen(ColorTranslator.FromOle(RGB(100, 100, 100)))
                 pn.Width = 40
                 r(1) = Int(Val(YukaData(i, 1)))
@@ -320,6 +364,7 @@ Partial Public Class maincad
 
                     s = YukaData(i, 18)
 
+                    soridstr.Dispose()
                     soridstr = New SolidBrush(ColorTranslator.FromOle(RGB(0, 0, 0)))
 
                     g.ScaleTransform(1, -1)
@@ -338,5 +383,9 @@ Partial Public Class maincad
             End If
         Next
 
+        pn.Dispose()
+        soridstr.Dispose()
+        sf.Dispose()
+        fnt.Dispose()
     End Sub
 End Class
