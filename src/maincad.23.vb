@@ -28,12 +28,18 @@ Partial Public Class maincad
         Dim th2 As Double = 0
         Dim ii As Integer
         ' Returns before the flip below, so an empty list leaves g untouched.
-        If Kabe1Count = 0 Then Exit Sub
+        If Kabe1Count = 0 Then
+            drawBrush.Dispose()
+            myFont.Dispose()
+            sf.Dispose()
+            Exit Sub
+        End If
         ' Flips Y so text draws upright, which is why every Y value below is negated. The matching
         ' flip at the end restores g.
         g.ScaleTransform(1, -1)
         For ii = 0 To Kabe1Count - 1
             If Kabe1Data(ii, 0) = Kaisu Then
+                drawBrush.Dispose()
                 If Kabe1Data(ii, 2) = Kabe1Data(ii, 5) Then
                     ' The empty test must come first. On an empty selection InStr returns 0, and
                     ' Left would get length -1 and raise an error.
@@ -111,6 +117,9 @@ Partial Public Class maincad
             End If
         Next
         g.ScaleTransform(1, -1)
+        drawBrush.Dispose()
+        myFont.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>
@@ -135,10 +144,16 @@ Partial Public Class maincad
         th = 0
         Dim th2 As Double = 0
         Dim ii As Integer
-        If Kabe2Count = 0 Then Exit Sub
+        If Kabe2Count = 0 Then
+            drawBrush.Dispose()
+            myFont.Dispose()
+            sf.Dispose()
+            Exit Sub
+        End If
         g.ScaleTransform(1, -1)
         For ii = 0 To Kabe2Count - 1
             If Kabe2Data(ii, 0) = Kaisu Then
+                drawBrush.Dispose()
                 If Kabe2Data(ii, 2) = Kabe2Data(ii, 5) Then
                     If Setugobuselect = "" Then
                         drawBrush = New System.Drawing.SolidBrush(Color.Black)
@@ -203,6 +218,9 @@ Partial Public Class maincad
             End If
         Next
         g.ScaleTransform(1, -1)
+        drawBrush.Dispose()
+        myFont.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>
@@ -227,10 +245,16 @@ Partial Public Class maincad
         th = 0
         Dim th2 As Double = 0
         Dim ii As Integer
-        If Kabe3Count = 0 Then Exit Sub
+        If Kabe3Count = 0 Then
+            drawBrush.Dispose()
+            myFont.Dispose()
+            sf.Dispose()
+            Exit Sub
+        End If
         g.ScaleTransform(1, -1)
         For ii = 0 To Kabe3Count - 1
             If Kabe3Data(ii, 0) = Kaisu Then
+                drawBrush.Dispose()
                 ' Horizontal wall. Column 7 here, and Setugobuselect when not empty, must contain
                 ' a space or Left gets length -1.
                 If Kabe3Data(ii, 2) = Kabe3Data(ii, 5) Then
@@ -294,6 +318,9 @@ Partial Public Class maincad
             End If
         Next
         g.ScaleTransform(1, -1)
+        drawBrush.Dispose()
+        myFont.Dispose()
+        sf.Dispose()
     End Sub
 #End Region
 End Class
