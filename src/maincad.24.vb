@@ -37,6 +37,8 @@ Partial Public Class maincad
                 ' Column 19 equal to 5 overrides the type code in column 14. If neither matches,
                 ' the brush of the last colored wall is kept, or the light default above if there
                 ' was none.
+                Dim OldPen As Pen = KansenPen
+                Dim OldBrush As SolidBrush = KansenBrush
                 If Val(Kabe1Data(i, 19)) = 5 Then
 
                     KansenPen = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
@@ -72,6 +74,10 @@ Partial Public Class maincad
                     KansenPen = New Pen(ColorTranslator.FromOle(RGB(0, 153, 51)))
                     KansenBrush = New SolidBrush(ColorTranslator.FromOle(RGB(0, 153, 51)))
                 End If
+                If KansenBrush IsNot OldBrush Then
+                    OldPen.Dispose()
+                    OldBrush.Dispose()
+                End If
 
 
                 ' || 縦方向
@@ -81,7 +87,7 @@ Partial Public Class maincad
                     ' The vertical band runs from x-80 to x, so the band from 壁表示2 (x to x+80)
                     ' meets it on the wall line.
                     KabeRectangle.X = Int(Val(Kabe1Data(i, 1))) - 80
-                    KabeRectangle.Y = Int(Val(Kabe1Data(i, 2)))
+                    KabeRectangle.Y = Int(Math.Min(Val(Kabe1Data(i, 2)), Val(Kabe1Data(i, 5))))
                     KabeRectangle.Width = 80
                     KabeRectangle.Height = Int(Math.Abs(Val(Kabe1Data(i, 2)) - Val(Kabe1Data(i, 5))))
                     g.FillRectangle(KansenBrush, KabeRectangle)
@@ -91,7 +97,7 @@ Partial Public Class maincad
 
 
                     Dim KabeRectangle As Rectangle
-                    KabeRectangle.X = Int(Val(Kabe1Data(i, 1)))
+                    KabeRectangle.X = Int(Math.Min(Val(Kabe1Data(i, 1)), Val(Kabe1Data(i, 4))))
                     ' The horizontal band runs from y to y+80, while 壁表示2 uses y-80 to y.
                     KabeRectangle.Y = Int(Val(Kabe1Data(i, 2)))
                     KabeRectangle.Width = Int(Math.Abs(Val(Kabe1Data(i, 1)) - Val(Kabe1Data(i, 4))))
@@ -159,6 +165,8 @@ Partial Public Class maincad
             End If
 
         Next
+        KansenPen.Dispose()
+        KansenBrush.Dispose()
     End Sub
     ''' <summary>
     ''' Same as 壁表示 but for Kabe2Data, with each band placed on the other side of the wall line.
@@ -183,6 +191,8 @@ Partial Public Class maincad
 
         For i As Integer = 0 To Kabe2Count - 1
             If Val(Kabe2Data(i, 0)) = Kaisu Then
+                Dim OldPen As Pen = KansenPen
+                Dim OldBrush As SolidBrush = KansenBrush
                 If Val(Kabe2Data(i, 19)) = 5 Then
                     KansenPen = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
                     KansenBrush = New SolidBrush(ColorTranslator.FromOle(RGB(255, 0, 255)))
@@ -206,20 +216,24 @@ Partial Public Class maincad
                     KansenPen = New Pen(ColorTranslator.FromOle(RGB(0, 153, 51)))
                     KansenBrush = New SolidBrush(ColorTranslator.FromOle(RGB(0, 153, 51)))
                 End If
+                If KansenBrush IsNot OldBrush Then
+                    OldPen.Dispose()
+                    OldBrush.Dispose()
+                End If
                 ' || 縦方向
                 If Val(Kabe2Data(i, 1)) = Val(Kabe2Data(i, 4)) Then
                     Dim KabeRectangle As Rectangle
                     ' Unlike 壁表示, X is not reduced by 80, so the band lies on the higher-x side of
                     ' the line.
                     KabeRectangle.X = Int(Val(Kabe2Data(i, 1)))
-                    KabeRectangle.Y = Int(Val(Kabe2Data(i, 2)))
+                    KabeRectangle.Y = Int(Math.Min(Val(Kabe2Data(i, 2)), Val(Kabe2Data(i, 5))))
                     KabeRectangle.Width = 80
                     KabeRectangle.Height = Int(Math.Abs(Val(Kabe2Data(i, 2)) - Val(Kabe2Data(i, 5))))
                     g.FillRectangle(KansenBrush, KabeRectangle)
                     ' == 横方向
                 ElseIf Val(Kabe2Data(i, 2)) = Val(Kabe2Data(i, 5)) Then
                     Dim KabeRectangle As Rectangle
-                    KabeRectangle.X = Int(Val(Kabe2Data(i, 1)))
+                    KabeRectangle.X = Int(Math.Min(Val(Kabe2Data(i, 1)), Val(Kabe2Data(i, 4))))
                     ' Subtracting 80 puts the band on the lower-y side, opposite to 壁表示.
                     KabeRectangle.Y = Int(Val(Kabe2Data(i, 2))) - 80
                     KabeRectangle.Width = Int(Math.Abs(Val(Kabe2Data(i, 1)) - Val(Kabe2Data(i, 4))))
@@ -281,6 +295,8 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        KansenPen.Dispose()
+        KansenBrush.Dispose()
 
     End Sub
 
