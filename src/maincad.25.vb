@@ -25,6 +25,8 @@ Partial Public Class maincad
                 ' A value of 5 in column 19 takes priority over the wall type in column 14. If
                 ' column 14 is outside 0 to 5, the wall keeps the brush of the previous wall, or
                 ' the pale initial brush if no earlier wall set one.
+                Dim OldPen As Pen = PenR
+                Dim OldBrush As SolidBrush = MyBrush
                 If Val(Kabe3Data(i, 19)) = 5 Then
                     PenR = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
                     MyBrush = New SolidBrush(ColorTranslator.FromOle(RGB(255, 0, 255)))
@@ -47,19 +49,21 @@ Partial Public Class maincad
                     PenR = New Pen(ColorTranslator.FromOle(RGB(0, 153, 51)))
                     MyBrush = New SolidBrush(ColorTranslator.FromOle(RGB(0, 153, 51)))
                 End If
+                If OldPen IsNot PenR Then OldPen.Dispose()
+                If OldBrush IsNot MyBrush Then OldBrush.Dispose()
 
                 ' A wall whose two ends are the same point takes this branch. As a result, the
                 ' diagonal branches always have a nonzero length to divide by.
                 If Val(Kabe3Data(i, 1)) = Val(Kabe3Data(i, 4)) Then
                     KabeRect.X = Int(Val(Kabe3Data(i, 1))) - 40          '壁のX始点位置
-                    KabeRect.Y = Int(Val(Kabe3Data(i, 2)))               '壁のY始点位置
+                    KabeRect.Y = Int(Math.Min(Val(Kabe3Data(i, 2)), Val(Kabe3Data(i, 5))))               '壁のY始点位置
                     ' The width of 80 is the wall thickness, 40 on each side of the wall line. The
                     ' X is shifted by 40 for this reason.
                     KabeRect.Width = 80
                     KabeRect.Height = Int(Math.Abs(Val(Kabe3Data(i, 2)) - Val(Kabe3Data(i, 5))))
                     g.FillRectangle(MyBrush, KabeRect)
                 ElseIf Val(Kabe3Data(i, 2)) = Val(Kabe3Data(i, 5)) Then
-                    KabeRect.X = Int(Val(Kabe3Data(i, 1)))      '壁のX始点位置
+                    KabeRect.X = Int(Math.Min(Val(Kabe3Data(i, 1)), Val(Kabe3Data(i, 4))))      '壁のX始点位置
                     ' The Y is shifted by 40 so the horizontal bar is centred on the wall line.
                     KabeRect.Y = Int(Val(Kabe3Data(i, 2))) - 40 '壁のY始点位置
                     KabeRect.Width = Int(Math.Abs(Val(Kabe3Data(i, 1)) - Val(Kabe3Data(i, 4))))
@@ -111,10 +115,10 @@ Partial Public Class maincad
                         K(6) = Int(差Y * 長手補正)     'dy
                         '座標の計算  時計回りに四隅の座標を指定
 
-                        Points = {New Point(K(1) - K(6), K(2) - K(5)), _
-                                  New Point(K(3) - K(6), K(4) - K(5)), _
-                                  New Point(K(3) + K(6), K(4) + K(5)), _
-                                  New Point(K(1) + K(6), K(2) + K(5))}   '時計回りに四隅の座標を指定
+                        Points = {New Point(K(1) - K(6), K(2) + K(5)), _
+                                  New Point(K(3) - K(6), K(4) + K(5)), _
+                                  New Point(K(3) + K(6), K(4) - K(5)), _
+                                  New Point(K(1) + K(6), K(2) - K(5))}   '時計回りに四隅の座標を指定
                         g.FillPolygon(MyBrush, Points, Drawing2D.FillMode.Winding)
 
                     End If
@@ -124,6 +128,8 @@ Partial Public Class maincad
             End If
         Next
 EndOfProc:
+        PenR.Dispose()
+        MyBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -147,17 +153,18 @@ EndOfProc:
                 '*******************************
                 '  軸表示
                 '*******************************
+                MyBrush.Dispose()
                 MyBrush = New SolidBrush(ColorTranslator.FromOle(RGB(150, 150, 150)))
 
 
                 If Val(Kabe3Data(i, 1)) = Val(Kabe3Data(i, 4)) Then
                     KabeRect.X = Int(Val(Kabe3Data(i, 1))) - 40          '壁のX始点位置
-                    KabeRect.Y = Int(Val(Kabe3Data(i, 2)))               '壁のY始点位置
+                    KabeRect.Y = Int(Math.Min(Val(Kabe3Data(i, 2)), Val(Kabe3Data(i, 5))))               '壁のY始点位置
                     KabeRect.Width = 80
                     KabeRect.Height = Int(Math.Abs(Val(Kabe3Data(i, 2)) - Val(Kabe3Data(i, 5))))
                     g.FillRectangle(MyBrush, KabeRect)
                 ElseIf Val(Kabe3Data(i, 2)) = Val(Kabe3Data(i, 5)) Then
-                    KabeRect.X = Int(Val(Kabe3Data(i, 1)))      '壁のX始点位置
+                    KabeRect.X = Int(Math.Min(Val(Kabe3Data(i, 1)), Val(Kabe3Data(i, 4))))      '壁のX始点位置
                     KabeRect.Y = Int(Val(Kabe3Data(i, 2))) - 40 '壁のY始点位置
                     KabeRect.Width = Int(Math.Abs(Val(Kabe3Data(i, 1)) - Val(Kabe3Data(i, 4))))
                     KabeRect.Height = 80
@@ -204,10 +211,10 @@ EndOfProc:
                         K(6) = Int(差Y * 長手補正)     'dy
                         '座標の計算  時計回りに四隅の座標を指定
 
-                        Points = {New Point(K(1) - K(6), K(2) - K(5)), _
-                                  New Point(K(3) - K(6), K(4) - K(5)), _
-                                  New Point(K(3) + K(6), K(4) + K(5)), _
-                                  New Point(K(1) + K(6), K(2) + K(5))}   '時計回りに四隅の座標を指定
+                        Points = {New Point(K(1) - K(6), K(2) + K(5)), _
+                                  New Point(K(3) - K(6), K(4) + K(5)), _
+                                  New Point(K(3) + K(6), K(4) - K(5)), _
+                                  New Point(K(1) + K(6), K(2) - K(5))}   '時計回りに四隅の座標を指定
                         g.FillPolygon(MyBrush, Points, Drawing2D.FillMode.Winding)
 
                     End If
@@ -216,6 +223,7 @@ EndOfProc:
             End If
         Next
 EndOfProc:
+        MyBrush.Dispose()
     End Sub
 
 #End Region
