@@ -24,21 +24,22 @@ Partial Public Class maincad
         If Kabe1Count = 0 Then Exit Sub
         For i = 0 To Kabe1Count - 1
             If Val(Kabe1Data(i, 0)) = Kaisu Then
+                Hb.Dispose()
                 Hb = New SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(200, 200, 200)))
                 ' A wall whose start and end points coincide also lands here, with zero height. So
                 ' the slanted branches never divide by a zero length.
                 If Val(Kabe1Data(i, 1)) = Val(Kabe1Data(i, 4)) Then
-                    ' The band lies on the smaller-X side of the line. It starts at the start Y,
-                    ' so it covers the wall only when the start Y is the smaller one.
+                    ' The band lies on the smaller-X side of the line. It starts at the smaller Y,
+                    ' so it covers the wall whichever end comes first.
                     rec.X = Int(Val(Kabe1Data(i, 1))) - 80
-                    rec.Y = Int(Val(Kabe1Data(i, 2)))
+                    rec.Y = Int(Math.Min(Val(Kabe1Data(i, 2)), Val(Kabe1Data(i, 5))))
                     rec.Width = 80
                     rec.Height = Int(Math.Abs(Val(Kabe1Data(i, 2)) - Val(Kabe1Data(i, 5))))
                     g.FillRectangle(Hb, rec)
                 ElseIf Val(Kabe1Data(i, 2)) = Val(Kabe1Data(i, 5)) Then
-                    ' The band lies toward larger Y, starting at the start X. It covers the wall
-                    ' only when the start X is the smaller one.
-                    rec.X = Int(Val(Kabe1Data(i, 1)))
+                    ' The band lies toward larger Y, starting at the smaller X, so it covers the
+                    ' wall whichever end comes first.
+                    rec.X = Int(Math.Min(Val(Kabe1Data(i, 1)), Val(Kabe1Data(i, 4))))
                     rec.Y = Int(Val(Kabe1Data(i, 2)))
                     rec.Width = Int(Math.Abs(Val(Kabe1Data(i, 1)) - Val(Kabe1Data(i, 4))))
                     rec.Height = 80
@@ -90,6 +91,7 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        Hb.Dispose()
     End Sub
 
     ''' <summary>
@@ -113,16 +115,17 @@ Partial Public Class maincad
         If Kabe2Count = 0 Then Exit Sub
         For i = 0 To Kabe2Count - 1
             If Val(Kabe2Data(i, 0)) = Kaisu Then
+                Hb.Dispose()
                 Hb = New SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(200, 200, 200)))
                 If Val(Kabe2Data(i, 1)) = Val(Kabe2Data(i, 4)) Then
                     ' The band lies toward larger X, the opposite of 壁表示3.
                     rec.X = Int(Val(Kabe2Data(i, 1)))
-                    rec.Y = Int(Val(Kabe2Data(i, 2)))
+                    rec.Y = Int(Math.Min(Val(Kabe2Data(i, 2)), Val(Kabe2Data(i, 5))))
                     rec.Width = 80
                     rec.Height = Int(Math.Abs(Val(Kabe2Data(i, 2)) - Val(Kabe2Data(i, 5))))
                     g.FillRectangle(Hb, rec)
                 ElseIf Val(Kabe2Data(i, 2)) = Val(Kabe2Data(i, 5)) Then
-                    rec.X = Int(Val(Kabe2Data(i, 1)))
+                    rec.X = Int(Math.Min(Val(Kabe2Data(i, 1)), Val(Kabe2Data(i, 4))))
                     ' The band lies toward smaller Y, the opposite of 壁表示3.
                     rec.Y = Int(Val(Kabe2Data(i, 2))) - 80
                     rec.Width = Int(Math.Abs(Val(Kabe2Data(i, 1)) - Val(Kabe2Data(i, 4))))
@@ -165,6 +168,7 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        Hb.Dispose()
     End Sub
 
 End Class
