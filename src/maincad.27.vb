@@ -18,15 +18,16 @@ Partial Public Class maincad
 
         Dim k As New Rectangle
 
-        ' Leaving here also skips all Kabe2Data walls.
-        If Kabe1Count = 0 Then Exit Sub
-        If Kaisu <> 4 Then Exit Sub
+        ' Leaving here happens only when neither wall table has walls.
+        If Kabe1Count = 0 And Kabe2Count = 0 Then p.Dispose() : bru.Dispose() : Exit Sub
+        If Kaisu <> 4 Then p.Dispose() : bru.Dispose() : Exit Sub
 
         ' Only walls tagged with the storey after Kaidate are drawn.
         kai = Kaidate + 1
         '1次元目の配列に壁のデータがあった場合
         For i = 0 To Kabe1Count - 1
             If Val(Kabe1Data(i, 0)) = kai Then
+                bru.Dispose()
                 bru = New SolidBrush(ColorTranslator.FromOle(RGB(150, 150, 150)))
                 If Val(Kabe1Data(i, 1)) = Val(Kabe1Data(i, 4)) Then 'X1,X2が等しい場合(垂直)
                     ' Vertical Kabe1Data walls lie left of X (X - 80); Kabe2Data ones lie right of
@@ -100,10 +101,11 @@ Partial Public Class maincad
 
             End If
         Next
-        If Kabe2Count = 0 Then Exit Sub
-        If Kaisu <> 4 Then Exit Sub
+        If Kabe2Count = 0 Then p.Dispose() : bru.Dispose() : Exit Sub
+        If Kaisu <> 4 Then p.Dispose() : bru.Dispose() : Exit Sub
         For i = 0 To Kabe2Count - 1
             If Val(Kabe2Data(i, 0)) = kai Then
+                bru.Dispose()
                 bru = New SolidBrush(ColorTranslator.FromOle(RGB(150, 150, 150)))
                 If Val(Kabe2Data(i, 1)) = Val(Kabe2Data(i, 4)) Then '傾きなしの垂直壁
                     k.X = Int(Val(Kabe2Data(i, 1)))
@@ -167,6 +169,8 @@ Partial Public Class maincad
 
             End If
         Next
+        p.Dispose()
+        bru.Dispose()
 
 
     End Sub
