@@ -15,6 +15,7 @@ Partial Public Class maincad
         Dim st As Drawing.Point
         Dim ed As Drawing.Point
         Dim br As New SolidBrush(ColorTranslator.FromOle(RGB(245, 255, 255)))
+        Try
         Dim c(6) As Integer
         Dim i As Integer
         Dim h As Object
@@ -27,8 +28,8 @@ Partial Public Class maincad
 
         Dim poly() As Point = p
 
-        ' A count of Nothing equals 0, so an empty wall list draws nothing.
-        If Kabe1Count = Nothing Then Exit Sub
+        ' Nothing is drawn only when both wall lists are empty.
+        If Kabe1Count = 0 And Kabe2Count = 0 Then Exit Sub
         If Kaisu = 1 Then Exit Sub
 
         ' With Kaisu 4, Kaidate 0, 1 and 2 pick floors 1, 2 and 3. Otherwise the floor is Kaisu -
@@ -46,6 +47,7 @@ Partial Public Class maincad
 
         For i = 0 To Kabe1Count - 1
             If Val(Kabe1Data(i, 0)) = i1 Then
+                br.Dispose()
                 br = New SolidBrush(ColorTranslator.FromOle(RGB(150, 150, 150)))
                 ' A zero-length wall also matches here and gives a zero-height rectangle, so the
                 ' slanted branch never divides by a zero length.
@@ -55,7 +57,7 @@ Partial Public Class maincad
                     ' Kabe1 vertical bands sit left of the line, which is why X is shifted by 80.
                     ' Horizontal bands sit below it, at larger Y.
                     np2.X = Int(Val(Kabe1Data(i, 1))) - 80
-                    np2.Y = Int(Val(Kabe1Data(i, 2)))
+                    np2.Y = Int(Math.Min(Val(Kabe1Data(i, 2)), Val(Kabe1Data(i, 5))))
                     np2.Width = 80
                     np2.Height = Int(Math.Abs(Val(Kabe1Data(i, 2)) - Val(Kabe1Data(i, 5))))
 
@@ -63,7 +65,7 @@ Partial Public Class maincad
                 ElseIf Val(Kabe1Data(i, 2)) = Val(Kabe1Data(i, 5)) Then
                     Dim np2 As Drawing.Rectangle
 
-                    np2.X = Int(Val(Kabe1Data(i, 1)))
+                    np2.X = Int(Math.Min(Val(Kabe1Data(i, 1)), Val(Kabe1Data(i, 4))))
                     np2.Y = Int(Val(Kabe1Data(i, 2)))
                     np2.Width = Int(Math.Abs(Val(Kabe1Data(i, 1)) - Val(Kabe1Data(i, 4))))
                     np2.Height = 80
@@ -137,6 +139,7 @@ Partial Public Class maincad
         For i = 0 To Kabe2Count - 1
 
             If Val(Kabe2Data(i, 0)) = i1 Then
+                br.Dispose()
                 br = New SolidBrush(ColorTranslator.FromOle(RGB(150, 150, 150)))
 
                 If Val(Kabe2Data(i, 1)) = Val(Kabe2Data(i, 4)) Then 'X1=X2
@@ -144,7 +147,7 @@ Partial Public Class maincad
 
                     ' Kabe2 vertical bands sit right of the line, the opposite side from Kabe1.
                     np2.X = Int(Val(Kabe2Data(i, 1)))
-                    np2.Y = Int(Val(Kabe2Data(i, 2)))
+                    np2.Y = Int(Math.Min(Val(Kabe2Data(i, 2)), Val(Kabe2Data(i, 5))))
                     np2.Width = 80
                     np2.Height = Int(Math.Abs(Val(Kabe2Data(i, 2)) - Val(Kabe2Data(i, 5))))
 
@@ -152,7 +155,7 @@ Partial Public Class maincad
                 ElseIf Val(Kabe2Data(i, 2)) = Val(Kabe2Data(i, 5)) Then
                     Dim np2 As Drawing.Rectangle
 
-                    np2.X = Int(Val(Kabe2Data(i, 1)))
+                    np2.X = Int(Math.Min(Val(Kabe2Data(i, 1)), Val(Kabe2Data(i, 4))))
                     ' Kabe2 horizontal bands sit above the line, at smaller Y, the opposite side
                     ' from Kabe1.
                     np2.Y = Int(Val(Kabe2Data(i, 2))) - 80
@@ -212,5 +215,9 @@ Partial Public Class maincad
             End If
         Next
 
+        Finally
+            br.Dispose()
+            ptn.Dispose()
+        End Try
     End Sub
 End Class
