@@ -16,10 +16,12 @@ Partial Public Class maincad
         Dim L1 As Object
         Dim PT(6) As Integer
         Dim Kabe1Point1() As Point = {New Point(0 - 3000, 0 - 3000), New Point(0 - 1000, 0 - 3000), New Point(0 - 2500, 0 - 500)}
-        If Kabe1Count = 0 Then Exit Sub
+        If Kabe1Count = 0 Then 外周斜め壁１.Dispose() : 外周斜め壁１Fill.Dispose() : Exit Sub
         For i = 0 To Kabe1Count - 1
             ' Column 0 holds the floor number; columns 1,2 and 4,5 are the start and end x,y.
             If Val(Kabe1Data(i, 0)) = Kaisu Then
+                外周斜め壁１.Dispose()
+                外周斜め壁１Fill.Dispose()
                 If Val(Kabe1Data(i, 19)) = 5 Then
                     外周斜め壁１ = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
                     外周斜め壁１Fill = New SolidBrush(ColorTranslator.FromOle(RGB(255, 0, 255)))
@@ -44,15 +46,15 @@ Partial Public Class maincad
 
                 Dim h As Rectangle
                 ' A vertical wall's strip sits 80 units to the left of its line and runs down from
-                ' the start y.
+                ' the smaller y.
                 If Val(Kabe1Data(i, 1)) = Val(Kabe1Data(i, 4)) Then
                     h.X = Int(Val(Kabe1Data(i, 1))) - 80
-                    h.Y = Int(Val(Kabe1Data(i, 2)))
+                    h.Y = Int(Math.Min(Val(Kabe1Data(i, 2)), Val(Kabe1Data(i, 5))))
                     h.Width = 80
                     h.Height = Int(Math.Abs(Val(Kabe1Data(i, 2)) - Val(Kabe1Data(i, 5))))
                     g.FillRectangle(外周斜め壁１Fill, h)
                 ElseIf Val(Kabe1Data(i, 2)) = Val(Kabe1Data(i, 5)) Then
-                    h.X = Int(Val(Kabe1Data(i, 1)))
+                    h.X = Int(Math.Min(Val(Kabe1Data(i, 1)), Val(Kabe1Data(i, 4))))
                     h.Y = Int(Val(Kabe1Data(i, 2)))
                     h.Width = Int(Math.Abs(Val(Kabe1Data(i, 1)) - Val(Kabe1Data(i, 4))))
                     h.Height = 80
@@ -111,6 +113,8 @@ Partial Public Class maincad
 
             End If
         Next
+        外周斜め壁１.Dispose()
+        外周斜め壁１Fill.Dispose()
     End Sub
 
 
