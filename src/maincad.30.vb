@@ -24,6 +24,8 @@ Partial Public Class maincad
         If Kabe2Count = 0 Then Exit Sub
         For i = 0 To Kabe2Count - 1
             If Val(Kabe2Data(i, 0)) = Kaisu Then
+                pen1.Dispose()
+                cbr.Dispose()
                 ' Type 5 colouring takes priority over any slope colour.
                 If Val(Kabe2Data(i, 19)) = 5 Then
                     pen1 = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
@@ -53,12 +55,12 @@ Partial Public Class maincad
                 If Val(Kabe2Data(i, 1)) = Val(Kabe2Data(i, 4)) Then
                     ' Vertical walls become an 80-wide bar placed to the left of the line.
                     r3.X = Int(Val(Kabe2Data(i, 1))) - 80
-                    r3.Y = Int(Val(Kabe2Data(i, 2)))
+                    r3.Y = Int(Math.Min(Val(Kabe2Data(i, 2)), Val(Kabe2Data(i, 5))))
                     r3.Width = 80
                     r3.Height = Int(Math.Abs(Val(Kabe2Data(i, 2)) - Val(Kabe2Data(i, 5))))
                     g.FillRectangle(cbr, r3)
                 ElseIf Val(Kabe2Data(i, 2)) = Val(Kabe2Data(i, 5)) Then
-                    r3.X = Int(Val(Kabe2Data(i, 1)))
+                    r3.X = Int(Math.Min(Val(Kabe2Data(i, 1)), Val(Kabe2Data(i, 4))))
                     r3.Y = Int(Val(Kabe2Data(i, 2)))
                     r3.Width = Int(Math.Abs(Val(Kabe2Data(i, 1)) - Val(Kabe2Data(i, 4))))
                     r3.Height = 80
@@ -116,6 +118,8 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        pen1.Dispose()
+        cbr.Dispose()
     End Sub
 
 End Class
