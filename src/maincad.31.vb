@@ -18,6 +18,8 @@ Partial Public Class maincad
                 ' Kind 5 is tested first and overrides the alignment colours. After that the first
                 ' matching test wins, so a wall off by under 50 on either axis is red rather than
                 ' the under-100 colour.
+                B.Dispose()
+                V.Dispose()
                 If Val(Kabe3Data(i, 19)) = 5 Then
                     B = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
                     V = New SolidBrush(ColorTranslator.FromOle(RGB(255, 0, 255)))
@@ -37,12 +39,12 @@ Partial Public Class maincad
                 If Val(Kabe3Data(i, 1)) = Val(Kabe3Data(i, 4)) Then
                     ' A vertical wall becomes an 80-wide rectangle centred on its x.
                     DA.X = Int(Val(Kabe3Data(i, 1))) - 40
-                    DA.Y = Int(Val(Kabe3Data(i, 2)))
+                    DA.Y = Int(Math.Min(Val(Kabe3Data(i, 2)), Val(Kabe3Data(i, 5))))
                     DA.Width = 80
                     DA.Height = Int(Math.Abs(Val(Kabe3Data(i, 2)) - Val(Kabe3Data(i, 5))))
                     g.FillRectangle(V, DA)
                 ElseIf Val(Kabe3Data(i, 2)) = Val(Kabe3Data(i, 5)) Then
-                    DA.X = Int(Val(Kabe3Data(i, 1)))
+                    DA.X = Int(Math.Min(Val(Kabe3Data(i, 1)), Val(Kabe3Data(i, 4))))
                     DA.Y = Int(Val(Kabe3Data(i, 2))) - 40
                     DA.Width = Int(Math.Abs(Val(Kabe3Data(i, 1)) - Val(Kabe3Data(i, 4))))
                     DA.Height = 80
@@ -78,12 +80,14 @@ Partial Public Class maincad
                         MX(4) = Int(Val(Kabe3Data(i, 5)))
                         MX(5) = Int(x2 * sa)
                         MX(6) = Int(y2 * sa)
-                        P = {New Point(MX(1) - MX(6), MX(2) - MX(5)), New Point(MX(3) - MX(6), MX(4) - MX(5)), New Point(MX(3) + MX(6), MX(4) + MX(5)), New Point(MX(1) + MX(6), MX(2) + MX(5))}
+                        P = {New Point(MX(1) - MX(6), MX(2) + MX(5)), New Point(MX(3) - MX(6), MX(4) + MX(5)), New Point(MX(3) + MX(6), MX(4) - MX(5)), New Point(MX(1) + MX(6), MX(2) - MX(5))}
                         g.FillPolygon(V, P, System.Drawing.Drawing2D.FillMode.Winding)
                     End If
 
                 End If
             End If
         Next
+        B.Dispose()
+        V.Dispose()
     End Sub
 End Class
