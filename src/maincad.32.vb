@@ -12,10 +12,11 @@ Partial Public Class maincad
         Dim gx0(4) As Object, gy0(4) As Object, xyz As Object
         Dim pen7 As New System.Drawing.Pen(ColorTranslator.FromOle(RGB(0, 0, 255)))
         Dim Lx(4) As Integer, Rx(4) As Integer, Ry(4) As Integer, kk As Integer, i As Integer
-        If SujikaiCount = 0 Then Exit Sub
+        If SujikaiCount = 0 Then pen7.Dispose() : Exit Sub
         For i = 0 To SujikaiCount - 1
             ' Only braces whose column 0 equals the current floor are drawn.
             If Val(SujikaiData(i, 0)) = Kaisu Then
+                pen7.Dispose()
                 If Val(SujikaiData(i, 19)) = 5 Then
                     ' Kind 5 in column 19 is magenta whatever its run.
                     pen7 = New System.Drawing.Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
@@ -242,6 +243,7 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        pen7.Dispose()
         Exit Sub
     End Sub
 
