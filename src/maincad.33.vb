@@ -17,6 +17,7 @@ Partial Public Class maincad
             If Val(HojosenData(i, 0)) = Kaisu Then
                 ' Column 9 equal to 5 draws the line in magenta. Any other value draws it in
                 ' green.
+                GPen.Dispose()
                 If Val(HojosenData(i, 9)) = 5 Then
                     GPen = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
                 Else
@@ -33,6 +34,7 @@ Partial Public Class maincad
 
             End If
         Next
+        GPen.Dispose()
     End Sub
     ''' <summary>
     ''' Draws the columns. Kaisu 4 gets grey outlines only. Any other floor gets its own columns
@@ -47,6 +49,7 @@ Partial Public Class maincad
 
         Dim crc As Rectangle
 
+        GPen.Dispose()
         GPen = New Pen(ColorTranslator.FromOle(RGB(100, 100, 100)))
         GPen.Width = 20.0!
 
@@ -83,6 +86,8 @@ Partial Public Class maincad
                 '[作図]
                 If Val(HashiraData(i, 0)) = Kaisu Then
                     ' Column 19 equal to 5 gives magenta. Any other value gives blue.
+                    Bbrush.Dispose()
+                    GPen.Dispose()
                     If Val(HashiraData(i, 19)) = 5 Then 'FromHojo
                         Bbrush = New SolidBrush(ColorTranslator.FromOle(RGB(255, 0, 255)))
                         GPen = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
@@ -111,6 +116,8 @@ Partial Public Class maincad
                 If Kaisu = 2 And Val(HashiraData(i, 0)) = 1 And Val(HashiraData(i, 14)) = 100 Then
                     ' A row has only one floor value, so it never takes both this branch and the
                     ' floor branch above.
+                    Bbrush.Dispose()
+                    GPen.Dispose()
                     Bbrush = New SolidBrush(ColorTranslator.FromOle(RGB(255, 255, 255)))
                     GPen = New Pen(ColorTranslator.FromOle(RGB(0, 0, 255)))
                     GPen.Width = 30.0!
@@ -128,6 +135,8 @@ Partial Public Class maincad
 
             End If
         Next
+        GPen.Dispose()
+        Bbrush.Dispose()
     End Sub
     ''' <summary>
     ''' Same layout as 柱表示, but the pen stays grey at width 20 throughout, and own-floor columns are
