@@ -32,9 +32,10 @@ Partial Public Class maincad
 
         vlin = 0# : Muki = 0#
         ' This exit comes before the flip, so the transform is never left unbalanced.
-        If SujikaiCount = 0 Then Exit Sub
+        If SujikaiCount = 0 Then myFont.Dispose() : sf.Dispose() : myBrush.Dispose() : Exit Sub
 
         g.ScaleTransform(1, -1)
+        myBrush.Dispose()
 
         For i = 0 To SujikaiCount - 1
             If SujikaiData(i, 0) = Kaisu Then
@@ -59,6 +60,7 @@ Partial Public Class maincad
                     Ss = (Val(SujikaiData(i, 1)) + Val(SujikaiData(i, 4))) / 2 - size.Width / 2
                     Ts = -Val(SujikaiData(i, 2)) - 50 - size.Height
                     g.DrawString(Val2, myFont, myBrush, Ss, Ts)
+                    myBrush.Dispose()
                 ElseIf SujikaiData(i, 1) = SujikaiData(i, 4) Then
                     If Setugobuselect = "" Then
                         myBrush = New SolidBrush(Color.Black)
@@ -80,6 +82,7 @@ Partial Public Class maincad
                     ' A negative x of half the width centres the text along the line. The -50
                     ' offset keeps it clear of the line.
                     g.DrawString(Val2, myFont, myBrush, -size.Width / 2, -size.Height - 50)
+                    myBrush.Dispose()
                     g.RotateTransform(90)
                     g.TranslateTransform(-Ss, -Ts)
                 Else
@@ -110,12 +113,15 @@ Partial Public Class maincad
                     ' The rotation is negated because the y axis is flipped.
                     g.RotateTransform(-Muki)
                     g.DrawString(Val2, myFont, myBrush, -size.Width / 2, -size.Height - 50)
+                    myBrush.Dispose()
                     g.RotateTransform(Muki)
                     g.TranslateTransform(-Ss, -Ts)
                 End If
             End If
         Next
         g.ScaleTransform(1, -1)
+        myFont.Dispose()
+        sf.Dispose()
     End Sub
     Private Sub 横架材部材寸法表示()
         Dim i As Integer
@@ -140,7 +146,8 @@ Partial Public Class maincad
 
         vlin = 0# : Muki = 0#
         ' This exit also comes before the flip.
-        If OukaZaiCount = 0 Then Exit Sub
+        If OukaZaiCount = 0 Then myFont.Dispose() : sf.Dispose() : myBrush.Dispose() : Exit Sub
+        myBrush.Dispose()
         myBrush = New SolidBrush(Color.Black)
         g.ScaleTransform(1, -1)
 
@@ -185,6 +192,9 @@ Partial Public Class maincad
         Next
 
         g.ScaleTransform(1, -1)
+        myFont.Dispose()
+        sf.Dispose()
+        myBrush.Dispose()
 
     End Sub
     Private Sub 柱部材寸法表示()
@@ -208,7 +218,8 @@ Partial Public Class maincad
         Val2 = ""
 
         ' This exit also comes before the flip.
-        If HashiraCount = 0 Then Exit Sub
+        If HashiraCount = 0 Then myFont.Dispose() : sf.Dispose() : myBrush.Dispose() : Exit Sub
+        myBrush.Dispose()
         myBrush = New SolidBrush(Color.Black)
         g.ScaleTransform(1, -1)
 
@@ -226,6 +237,9 @@ Partial Public Class maincad
         Next
 
         g.ScaleTransform(1, -1)
+        myFont.Dispose()
+        sf.Dispose()
+        myBrush.Dispose()
     End Sub
     ''' <summary>
     ''' The passes run in a fixed order: types 2 and 3, then 4, then 1, then the column 9 check.
@@ -238,14 +252,16 @@ Partial Public Class maincad
         myPen1 = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 255)))
         Dim X(4) As Integer
 
-        If MensekiCount = 0 Then Exit Sub
+        If MensekiCount = 0 Then myPen1.Dispose() : Exit Sub
 
         For i = 0 To MensekiCount - 1
 
             If Val(MensekiData(i, 0)) = Kaisu Then
                 If Val(MensekiData(i, 7)) = 2 Then
+                    myPen1.Dispose()
                     myPen1 = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(153, 51, 204)))
                 ElseIf Val(MensekiData(i, 7)) = 3 Then
+                    myPen1.Dispose()
                     myPen1 = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(204, 153, 102)))
                 Else
                     ' Rows of other types are left to the later passes or not drawn at all.
@@ -265,6 +281,7 @@ Partial Public Class maincad
         For i = 0 To MensekiCount - 1
             If Val(MensekiData(i, 0)) = Kaisu Then
                 If Val(MensekiData(i, 7)) = 4 Then
+                    myPen1.Dispose()
                     myPen1 = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(0, 128, 0)))
                     myPen1.Width = 120
                     X(1) = Int(Val(MensekiData(i, 1)))
@@ -278,6 +295,7 @@ Partial Public Class maincad
         For i = 0 To MensekiCount - 1
             If Val(MensekiData(i, 0)) = Kaisu Then
                 If Val(MensekiData(i, 7)) = 1 Then
+                    myPen1.Dispose()
                     myPen1 = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 255)))
                     myPen1.Width = 120
                     X(1) = Int(Val(MensekiData(i, 1)))
@@ -293,6 +311,7 @@ Partial Public Class maincad
                 ' This pass tests column 9, not column 7, so a row can be drawn once for its type
                 ' and again here in magenta.
                 If Val(MensekiData(i, 9)) = 5 Then
+                    myPen1.Dispose()
                     myPen1 = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 255)))
                     myPen1.Width = 120
                     X(1) = Int(Val(MensekiData(i, 1)))
@@ -303,6 +322,7 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        myPen1.Dispose()
     End Sub
     ''' <summary>
     ''' Type 2 walls are drawn first and type 1 on top. Other types are not drawn.
@@ -313,10 +333,11 @@ Partial Public Class maincad
         myPen1 = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 255)))
         Dim X(4) As Integer
 
-        If KabetyoCount = 0 Then Exit Sub
+        If KabetyoCount = 0 Then myPen1.Dispose() : Exit Sub
         For i = 0 To KabetyoCount - 1
             If Val(KabetyoData(i, 0)) = Kaisu Then
                 If Val(KabetyoData(i, 7)) = 2 Then
+                    myPen1.Dispose()
                     myPen1 = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(153, 51, 204)))
                     myPen1.Width = 120
                     X(1) = Int(Val(KabetyoData(i, 1)))
@@ -330,6 +351,7 @@ Partial Public Class maincad
         For i = 0 To KabetyoCount - 1
             If Val(KabetyoData(i, 0)) = Kaisu Then
                 If Val(KabetyoData(i, 7)) = 1 Then
+                    myPen1.Dispose()
                     myPen1 = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 255)))
                     myPen1.Width = 120
                     X(1) = Int(Val(KabetyoData(i, 1)))
@@ -340,5 +362,6 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        myPen1.Dispose()
     End Sub
 End Class
