@@ -27,7 +27,7 @@ Partial Public Class maincad
 		str = ""
 		kyori = 0
 		angle = 0
-		If Module1.SeisinCount = 0 Then Exit Sub
+		If Module1.SeisinCount = 0 Then myFont.Dispose() : sf.Dispose() : mycolor.Dispose() : Exit Sub
 		' The Y axis is flipped here and flipped back after the loop so the text is not drawn
 		' mirrored. Every Y below is negated so the label lands on the same plan point. An exit
 		' between the two calls would leave g flipped.
@@ -36,6 +36,7 @@ Partial Public Class maincad
 			' Only walls on the current floor are labelled.
 			If (Module1.SeisinData(i1, 0) = Module1.Kaisu) Then
 				If Module1.SeisinData(i1, 2) = Module1.SeisinData(i1, 5) Then
+					mycolor.Dispose()
 					If Setugobuselect = "" Then
 						mycolor = New Drawing.SolidBrush(Color.Black)
 					Else
@@ -56,6 +57,7 @@ Partial Public Class maincad
 					Y = -Val(Module1.SeisinData(i1, 2)) - 50 - Msz.Height
 					g.DrawString(str, myFont, mycolor, X, Y)
 				ElseIf Module1.SeisinData(i1, 1) = Module1.SeisinData(i1, 4) Then
+					mycolor.Dispose()
 					If Setugobuselect = "" Then
 						mycolor = New Drawing.SolidBrush(Color.Black)
 					Else
@@ -87,6 +89,7 @@ Partial Public Class maincad
 					' Atan gives -90 to 90 degrees. Labels on slopes between -45 and -90 are
 					' turned half a turn, so -60.0 becomes 120.0.
 					If angle < -45 And angle > -90 Then angle += 180
+					mycolor.Dispose()
 					If Setugobuselect = "" Then
 						mycolor = New Drawing.SolidBrush(Color.Black)
 					Else
@@ -110,6 +113,9 @@ Partial Public Class maincad
 			End If
 		Next
 		g.ScaleTransform(1, -1)
+		myFont.Dispose()
+		sf.Dispose()
+		mycolor.Dispose()
 	End Sub
 	'
 	'　制震壁の表示
@@ -124,9 +130,10 @@ Partial Public Class maincad
 		Dim angle1, angle2, angle3
 		Dim sina, cosa
 		mypen = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 255)))
-		If Module1.SeisinCount = 0 Then Exit Sub
+		If Module1.SeisinCount = 0 Then mypen.Dispose() : Exit Sub
 		For i = 0 To (Module1.SeisinCount - 1)
 			If Val(Module1.SeisinData(i, 0)) = Module1.Kaisu Then
+				mypen.Dispose()
 				' A value of 5 in column 19 selects magenta; every other value gives green.
 				If Val(Module1.SeisinData(i, 19)) = 5 Then
 					mypen = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 255)))
@@ -239,5 +246,6 @@ Partial Public Class maincad
 				End If
 			End If
 		Next
+		mypen.Dispose()
 	End Sub
 End Class
