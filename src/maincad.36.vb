@@ -30,11 +30,12 @@ Partial Public Class maincad
         ReDim Ten2(4)
         ReDim Ten3(4)
 
-        If SeisinCount = 0 Then Exit Sub
+        If SeisinCount = 0 Then Pen1.Dispose() : Exit Sub
 
         For i = 0 To SeisinCount - 1
             ' Val turns a non-numeric floor cell into 0, so such a row is drawn only on floor 0.
             If Val(SeisinData(i, 0)) = Kaisu Then
+                Pen1.Dispose()
                 Pen1 = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(150, 150, 150)))
                 Pen1.Width = 50
                 ' Columns 1 and 2 are the start point and columns 4 and 5 the end point. Column 3
@@ -141,6 +142,7 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        Pen1.Dispose()
 
     End Sub
 #End Region
