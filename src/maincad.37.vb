@@ -23,22 +23,23 @@ Partial Public Class maincad
         ReDim asx(4), bsx(4), asy(4)
 
         '制震壁データが無い場合には捨てる
-        If SeisinCount = 0 Then Exit Sub
+        If SeisinCount = 0 Then p1.Dispose() : Exit Sub
 
         For i = 0 To SeisinCount - 1
 
             '施工回数が異なるものは処理しない
             If Val(SeisinData(i, 0)) <> Kaisu Then GoTo SeisinSkip
             '制震ダンパー
-            If Val(SujikaiData(i, 19)) = 5 Then
+            p1.Dispose()
+            If Val(SeisinData(i, 19)) = 5 Then
                 ' The first match wins, so type 5 overrides geometry. Exact vertical or horizontal
                 ' walls are grey before the spans under 50 (red) or under 100 (orange) are tested.
                 p1 = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 255)))
-            ElseIf SujikaiData(i, 1) = SujikaiData(i, 4) Or SujikaiData(i, 2) = SujikaiData(i, 5) Then
+            ElseIf SeisinData(i, 1) = SeisinData(i, 4) Or SeisinData(i, 2) = SeisinData(i, 5) Then
                 p1 = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(100, 100, 100)))
-            ElseIf Math.Abs(SujikaiData(i, 1) - SujikaiData(i, 4)) < 50 Or Math.Abs(SujikaiData(i, 2) - SujikaiData(i, 5)) < 50 Then
+            ElseIf Math.Abs(SeisinData(i, 1) - SeisinData(i, 4)) < 50 Or Math.Abs(SeisinData(i, 2) - SeisinData(i, 5)) < 50 Then
                 p1 = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0)))
-            ElseIf Math.Abs(SujikaiData(i, 1) - SujikaiData(i, 4)) < 100 Or Math.Abs(SujikaiData(i, 2) - SujikaiData(i, 5)) < 100 Then
+            ElseIf Math.Abs(SeisinData(i, 1) - SeisinData(i, 4)) < 100 Or Math.Abs(SeisinData(i, 2) - SeisinData(i, 5)) < 100 Then
                 p1 = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(255, 153, 102)))
             Else
                 p1 = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(128, 255, 255)))
@@ -167,6 +168,7 @@ Partial Public Class maincad
             End If
 SeisinSkip:
         Next i
+        p1.Dispose()
         Exit Sub
     End Sub
 
