@@ -28,6 +28,7 @@ Partial Public Class maincad
             ' Kaisu is 0.
             If Val(SujikaiData(i, 0)) = Kaisu Then
                 ' Brace type 5 in column 19 is drawn magenta. Every other value is drawn dark red.
+                pen_b.Dispose()
                 If Val(SujikaiData(i, 19)) = 5 Then
                     pen_b = New Pen(System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 255)))
                 Else
@@ -277,6 +278,7 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        pen_b.Dispose()
     End Sub
 
 #End Region
