@@ -13,7 +13,7 @@ Partial Public Class maincad
         Dim i As Integer, KRise As Integer, KaiKake As Integer
         Dim AA, BB, DD As Object
         Dim fp As New Pen(ColorTranslator.FromOle(RGB(150, 150, 150)))
-        If SujikaiCount = 0 Then Exit Sub
+        If SujikaiCount = 0 Then fp.Dispose() : Exit Sub
 
         fp.Width = 50
         For i = 0 To SujikaiCount - 1
@@ -241,6 +241,7 @@ Partial Public Class maincad
                 End If
             End If
         Next
+        fp.Dispose()
     End Sub
 
 End Class
