@@ -50,11 +50,17 @@ Partial Public Class maincad
         sf = New StringFormat
         ' With no members there is nothing to draw.
         If OukaZaiCount = 0 Then
+            fnt.Dispose()
+            sf.Dispose()
+            b.Dispose()
+            p.Dispose()
             Exit Sub
         End If
         For i = 0 To OukaZaiCount - 1
 
             If OukaZaiData(i, 0) = Kaisu Then
+                b.Dispose()
+                p.Dispose()
 
                 ' Kind 5 is drawn in its own colour. The other members are coloured by whether
                 ' they carry a label.
@@ -116,6 +122,7 @@ Partial Public Class maincad
 
                         ' b is replaced here, but the next member sets its brush again before
                         ' filling.
+                        b.Dispose()
                         b = New SolidBrush(ColorTranslator.FromOle(RGB(0, 0, 0)))
 
                         moji = OukaZaiData(i, 18)
@@ -165,6 +172,7 @@ Partial Public Class maincad
 
                         g.ScaleTransform(1, -1)
 
+                        b.Dispose()
                         b = New SolidBrush(ColorTranslator.FromOle(RGB(0, 0, 0)))
 
                         moji = OukaZaiData(i, 18)
@@ -216,6 +224,10 @@ Partial Public Class maincad
             End If
         Next i
 
+        fnt.Dispose()
+        sf.Dispose()
+        b.Dispose()
+        p.Dispose()
 
     End Sub
 
