@@ -18,6 +18,8 @@ Partial Public Class maincad
 
         ' r is declared outside the loop, so end flags other than 0 or 1 redraw the previous
         ' beam's rectangle.
+        p.Dispose()
+        sb.Dispose()
         If OukaZaiCount = 0 Then Exit Sub
 
         p = New Pen(ColorTranslator.FromOle(RGB(100, 100, 100)))
@@ -103,6 +105,7 @@ Partial Public Class maincad
             End If
         Next
 
+        p.Dispose()
     End Sub
 #End Region
 End Class
