@@ -23,14 +23,16 @@ Partial Public Class maincad
                     New Point(-1000, -3000),
                     New Point(-2500, -500)}
 
-        If OukaZaiCount = 0 Then Exit Sub
+        If OukaZaiCount = 0 Then p.Dispose() : b.Dispose() : Exit Sub
 
 
         For ii As Integer = 0 To OukaZaiCount - 1
 
             ' Only rows on the current floor whose column 19 is 5 are drawn.
             If OukaZaiData(ii, 0) = Kaisu AndAlso Val(OukaZaiData(ii, 19)) = 5 Then
+                b.Dispose()
                 b = New SolidBrush(ColorTranslator.FromOle(RGB(255, 204, 255)))
+                p.Dispose()
                 p = New Pen(ColorTranslator.FromOle(RGB(255, 0, 255)))
                 p.Width = 10
 
@@ -147,6 +149,9 @@ Partial Public Class maincad
             End If
 
         Next ii
+
+        p.Dispose()
+        b.Dispose()
 
 
     End Sub
