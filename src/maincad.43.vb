@@ -16,6 +16,7 @@ Partial Public Class maincad
         Dim cutpoint() As System.Drawing.Point = _
         {New Point(-3000, -3000), New Point(-1000, -3000), New Point(-2500, -500)}
 
+        Try
         ' Returning here also skips the column pass.
         If OukaZaiCount = 0 Then Exit Sub
         If Kaisu = 1 Then Exit Sub
@@ -41,6 +42,7 @@ Partial Public Class maincad
 
             If OukaZaiData(i, 0) = d Then
 
+                pen.Dispose()
                 pen = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0)))
                 pen.Width = 1
                 pen.DashStyle = Drawing.Drawing2D.DashStyle.Dot
@@ -163,6 +165,10 @@ Partial Public Class maincad
         End If
 
 
+        pen.Dispose()
+        pen = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0)))
+        pen.DashStyle = Drawing.Drawing2D.DashStyle.Dot
+
         For i = 0 To HashiraCount - 1 Step 1
             If Val(HashiraData(i, 0)) = d Then
                 ' A 200 square centred on the column point.
@@ -171,13 +177,16 @@ Partial Public Class maincad
                 rect.Width = 200
                 rect.Height = 200
 
-                ' The pen here is whatever the member loop last set: red dotted if any member on
-                ' floor d matched, otherwise the blue pen made at the start.
+                ' The columns take the red dotted pen of the lower-floor members.
                 g.DrawRectangle(pen, rect)
 
             End If
         Next
 
+        Finally
+            pen.Dispose()
+            sb.Dispose()
+        End Try
     End Sub
 
 End Class
