@@ -48,6 +48,8 @@ Partial Public Class maincad
         ' This exit comes before the first ScaleTransform, so the pair of flips around the loop
         ' stays balanced.
         If HashiraCount = 0 Then
+            myFont.Dispose()
+            myBrush.Dispose()
             Exit Sub
         End If
         ' Flips Y so text draws upright; every Y is negated while flipped. The second call after
@@ -56,6 +58,7 @@ Partial Public Class maincad
         For i = 0 To HashiraCount - 1
             '平面・断面判定
             If HashiraData(i, 0) = Kaisu Then
+                myBrush.Dispose()
 
                 ' An empty selection draws every label in black. Otherwise the ID before the first
                 ' space is compared with the selection's.
@@ -76,6 +79,7 @@ Partial Public Class maincad
                 TextY = -Val(HashiraData(i, 2)) + 50
                 g.DrawString(StrId, myFont, myBrush, TextX, TextY)
 
+                myBrush.Dispose()
                 If Setugobuselect = "" Then
                     myBrush = New SolidBrush(Color.Black)
                 ElseIf Strings.Left(HashiraData(i, 13), InStr(HashiraData(i, 13), " ") - 1) = Strings.Left(Setugobuselect, InStr(Setugobuselect, " ") - 1) Then '同じ部材タイプの場合
@@ -95,6 +99,8 @@ Partial Public Class maincad
             End If
         Next
         g.ScaleTransform(1, -1)
+        myBrush.Dispose()
+        myFont.Dispose()
     End Sub
     Private Sub 横架材接合部ＩＤ表示()
         Dim TextPrintPoint(4) As Integer
@@ -117,6 +123,8 @@ Partial Public Class maincad
         AngLines = 0
         AngWork = 0
         If OukaZaiCount = 0 Then
+            myFont.Dispose()
+            myBrush.Dispose()
             Exit Sub
         End If
         g.ScaleTransform(1, -1)
@@ -128,6 +136,7 @@ Partial Public Class maincad
                 ' Equal Y gives a horizontal beam. The start label is drawn 150 after the start,
                 ' and the end label finishes 150 before the end.
                 If OukaZaiData(i, 2) = OukaZaiData(i, 5) Then
+                    myBrush.Dispose()
 
                     If Setugobuselect = "" Then
                         myBrush = New SolidBrush(Color.Black)
@@ -143,6 +152,7 @@ Partial Public Class maincad
                     TextX = Val(OukaZaiData(i, 1)) + 150
                     TextY = -Val(OukaZaiData(i, 2)) + 100
                     g.DrawString(StrId, myFont, myBrush, TextX, TextY)
+                    myBrush.Dispose()
 
                     If Setugobuselect = "" Then
                         myBrush = New SolidBrush(Color.Black)
@@ -159,6 +169,7 @@ Partial Public Class maincad
                     TextY = -Val(OukaZaiData(i, 5)) + 100
                     g.DrawString(StrId, myFont, myBrush, TextX, TextY)
                 ElseIf OukaZaiData(i, 1) = OukaZaiData(i, 4) Then
+                    myBrush.Dispose()
 
                     If Setugobuselect = "" Then
                         myBrush = New SolidBrush(Color.Black)
@@ -176,6 +187,7 @@ Partial Public Class maincad
                     g.TranslateTransform(TextX, TextY)
                     g.RotateTransform(-90)
                     g.DrawString(StrId, myFont, myBrush, 0, 100)
+                    myBrush.Dispose()
                     ' The rotate and translate are undone in reverse order so the next label
                     ' starts from the flipped transform.
                     g.RotateTransform(90)
@@ -215,6 +227,7 @@ Partial Public Class maincad
                     End If
 
                     '文字列平面位置
+                    myBrush.Dispose()
 
                     If Setugobuselect = "" Then
                         myBrush = New SolidBrush(Color.Black)
@@ -232,6 +245,7 @@ Partial Public Class maincad
                     g.TranslateTransform(TextX, TextY)
                     g.RotateTransform(-AngWork)
                     g.DrawString(StrId, myFont, myBrush, 150, 100)
+                    myBrush.Dispose()
                     g.RotateTransform(AngWork)
                     g.TranslateTransform(-TextX, -TextY)
 
@@ -260,6 +274,8 @@ Partial Public Class maincad
             End If
         Next
         g.ScaleTransform(1, -1)
+        myBrush.Dispose()
+        myFont.Dispose()
     End Sub
     ''' <summary>
     ''' Each field is replaced by its decoded text, so this must run once per field. Text that is
