@@ -121,7 +121,7 @@ Partial Public Class maincad
                                         x11 = Xmin
                                         y11 = WWyy3
                                         x21 = Xmax
-                                        y21 = WWyy1
+                                        y21 = WWyy3
                                     End If
                                 ElseIf WorkStyle = 7 Then
                                     x11 = Xmin
