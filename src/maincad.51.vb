@@ -57,7 +57,7 @@ kaisu_found:
                     If OukaZaiData(i, 1) <> OukaZaiData(i, 4) Then
                         ListBox3.Items.Add(OukaZaiData(i, 4) * 10 + 500000)
                     End If
-                    Monc = 2
+                    Monc = ListBox3.Items.Count
                 Else
                     j = 0
                     For n = 0 To ((ListBox3.Items.Count) - 1)
@@ -89,7 +89,7 @@ kaisu_found:
                     If OukaZaiData(i, 2) <> OukaZaiData(i, 5) Then
                         ListBox4.Items.Add(OukaZaiData(i, 5) * 10 + 500000)
                     End If
-                    Mons = 2
+                    Mons = ListBox4.Items.Count
                 Else
                     j = 0
                     For n = 0 To ((ListBox4.Items.Count) - 1)
@@ -156,17 +156,17 @@ kaisu_found:
                     End If
                     k = 0
                     For j1 = 1 To Monc
-                        ' This lookup compares exactly, not within SakuzuGosa. An endpoint that
-                        ' was merged into a nearby coordinate leaves k or j at 0, and that end is
-                        ' not marked.
-                        If kabedata1(j1, 0) = kabedataNo(1) Then
+                        ' The first grid coordinate within SakuzuGosa is found, so an endpoint that
+                        ' was merged into a nearby coordinate is marked there. With none, k or j
+                        ' stays 0 and that end is not marked.
+                        If kabedata1(j1, 0) >= kabedataNo(1) - SakuzuGosa And kabedata1(j1, 0) <= kabedataNo(1) + SakuzuGosa Then
                             k = j1
                             Exit For
                         End If
                     Next
                     j = 0
                     For n1 = 1 To Mons
-                        If kabedata1(0, n1) = kabedataNo(2) Then
+                        If kabedata1(0, n1) >= kabedataNo(2) - SakuzuGosa And kabedata1(0, n1) <= kabedataNo(2) + SakuzuGosa Then
                             j = n1
                             Exit For
                         End If
@@ -186,14 +186,14 @@ kaisu_found:
 
                     k = 0
                     For j1 = 1 To Monc
-                        If kabedata1(j1, 0) = kabedataNo(4) Then
+                        If kabedata1(j1, 0) >= kabedataNo(4) - SakuzuGosa And kabedata1(j1, 0) <= kabedataNo(4) + SakuzuGosa Then
                             k = j1
                             Exit For
                         End If
                     Next
                     j = 0
                     For n1 = 1 To Mons
-                        If kabedata1(0, n1) = kabedataNo(5) Then
+                        If kabedata1(0, n1) >= kabedataNo(5) - SakuzuGosa And kabedata1(0, n1) <= kabedataNo(5) + SakuzuGosa Then
                             j = n1
                             Exit For
                         End If
@@ -224,14 +224,14 @@ kaisu_found:
                     End If
                     k = 0
                     For j1 = 1 To Monc
-                        If kabedata2(j1, 0) = kabedataNo(1) Then
+                        If kabedata2(j1, 0) >= kabedataNo(1) - SakuzuGosa And kabedata2(j1, 0) <= kabedataNo(1) + SakuzuGosa Then
                             k = j1
                             Exit For
                         End If
                     Next
                     j = 0
                     For n1 = 1 To Mons
-                        If kabedata2(0, n1) = kabedataNo(2) Then
+                        If kabedata2(0, n1) >= kabedataNo(2) - SakuzuGosa And kabedata2(0, n1) <= kabedataNo(2) + SakuzuGosa Then
                             j = n1
                             Exit For
                         End If
@@ -247,14 +247,14 @@ kaisu_found:
 
                     k = 0
                     For j1 = 1 To Monc
-                        If kabedata2(j1, 0) = kabedataNo(4) Then
+                        If kabedata2(j1, 0) >= kabedataNo(4) - SakuzuGosa And kabedata2(j1, 0) <= kabedataNo(4) + SakuzuGosa Then
                             k = j1
                             Exit For
                         End If
                     Next
                     j = 0
                     For n1 = 1 To Mons
-                        If kabedata2(0, n1) = kabedataNo(5) Then
+                        If kabedata2(0, n1) >= kabedataNo(5) - SakuzuGosa And kabedata2(0, n1) <= kabedataNo(5) + SakuzuGosa Then
                             j = n1
                             Exit For
                         End If
