@@ -50,7 +50,7 @@ jyuutaku:
                         If OukaZaiData(i, 1) <> OukaZaiData(i, 4) Then
                             ListBox3.Items.Add(OukaZaiData(i, 4) * 10 + 500000)
                         End If
-                        XCount = 2
+                        XCount = ListBox3.Items.Count
                     Else
                         Xflag = 0
                         ' A coordinate within SakuzuGosa of one already listed is not added, so
@@ -73,7 +73,7 @@ jyuutaku:
                         If OukaZaiData(i, 2) <> OukaZaiData(i, 5) Then
                             ListBox4.Items.Add(OukaZaiData(i, 5) * 10 + 500000)
                         End If
-                        YCount = 2
+                        YCount = ListBox4.Items.Count
                     Else
                         Yflag = 0
                         For j = 0 To ListBox4.Items.Count - 1
@@ -121,17 +121,17 @@ jyuutaku:
                         carray(5) = OukaZaiData(i, 2)
                     End If
                     k = 0
-                    ' Only an exact match with a grid coordinate is found. If there is none, k or
+                    ' The first grid coordinate within SakuzuGosa is found. If there is none, k or
                     ' l stays 0 and this end is not marked.
                     For j = 1 To XCount
-                        If Tatesiji(j, 0) = carray(1) Then
+                        If Tatesiji(j, 0) >= carray(1) - SakuzuGosa And Tatesiji(j, 0) <= carray(1) + SakuzuGosa Then
                             k = j
                             Exit For
                         End If
                     Next j
                     l = 0
                     For j = 1 To YCount
-                        If Tatesiji(0, j) = carray(2) Then
+                        If Tatesiji(0, j) >= carray(2) - SakuzuGosa And Tatesiji(0, j) <= carray(2) + SakuzuGosa Then
                             l = j
                             Exit For
                         End If
@@ -149,14 +149,14 @@ jyuutaku:
                     End If
                     k = 0
                     For j = 1 To XCount
-                        If Tatesiji(j, 0) = carray(4) Then
+                        If Tatesiji(j, 0) >= carray(4) - SakuzuGosa And Tatesiji(j, 0) <= carray(4) + SakuzuGosa Then
                             k = j
                             Exit For
                         End If
                     Next j
                     l = 0
                     For j = 1 To YCount
-                        If Tatesiji(0, j) = carray(5) Then
+                        If Tatesiji(0, j) >= carray(5) - SakuzuGosa And Tatesiji(0, j) <= carray(5) + SakuzuGosa Then
                             l = j
                             Exit For
                         End If
@@ -184,14 +184,14 @@ jyuutaku:
                     End If
                     k = 0
                     For j = 1 To XCount
-                        If Tatesiji2(j, 0) = carray(1) Then
+                        If Tatesiji2(j, 0) >= carray(1) - SakuzuGosa And Tatesiji2(j, 0) <= carray(1) + SakuzuGosa Then
                             k = j
                             Exit For
                         End If
                     Next j
                     l = 0
                     For j = 1 To YCount
-                        If Tatesiji2(0, j) = carray(2) Then
+                        If Tatesiji2(0, j) >= carray(2) - SakuzuGosa And Tatesiji2(0, j) <= carray(2) + SakuzuGosa Then
                             l = j
                             Exit For
                         End If
@@ -205,14 +205,14 @@ jyuutaku:
                     End If
                     k = 0
                     For j = 1 To XCount
-                        If Tatesiji2(j, 0) = carray(4) Then
+                        If Tatesiji2(j, 0) >= carray(4) - SakuzuGosa And Tatesiji2(j, 0) <= carray(4) + SakuzuGosa Then
                             k = j
                             Exit For
                         End If
                     Next j
                     l = 0
                     For j = 1 To YCount
-                        If Tatesiji2(0, j) = carray(5) Then
+                        If Tatesiji2(0, j) >= carray(5) - SakuzuGosa And Tatesiji2(0, j) <= carray(5) + SakuzuGosa Then
                             l = j
                             Exit For
                         End If
