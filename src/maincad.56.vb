@@ -24,7 +24,10 @@ Partial Public Class maincad
         ' image before g is created from it.
         Dim img As Bitmap = New Bitmap(main_bord.Width, main_bord.Height)
 
+        Dim oldImg As Image = main_bord.Image
         main_bord.Image = img
+        If g IsNot Nothing Then g.Dispose()
+        If oldImg IsNot Nothing Then oldImg.Dispose()
 
         g = Graphics.FromImage(main_bord.Image)
         'アンチエイリアス
@@ -85,6 +88,7 @@ Partial Public Class maincad
 
                     Exit For
                 End If
+                m.Dispose()
 
                 ' ykk starts at 1, so the first line is dashed and lines then alternate. Solid
                 ' lines fall on even multiples of GRID, which is every 2*GRID.
@@ -160,6 +164,7 @@ Partial Public Class maincad
 
                 x = Int(i * Val(GRID))
                 If -x < gyd And x > gyu Then Exit For
+                m.Dispose()
 
                 If ykk = 0 Then
 
@@ -236,6 +241,7 @@ Partial Public Class maincad
                 If -x < gxl And x > gxr Then
                     Exit For
                 End If
+                m.Dispose()
 
                 If ykk = 0 Then
 
@@ -307,6 +313,7 @@ Partial Public Class maincad
 
                 x = Int(i * Val(GRID) * 2 / 3)
                 If -x < gyd And x > gyu Then Exit For
+                m.Dispose()
 
                 If ykk = 0 Then
 
@@ -372,6 +379,7 @@ Partial Public Class maincad
 
         End If
 
+        m.Dispose()
         ' The orange axes through the origin are drawn after the grid so the grid does not cover
         ' them.
         g.DrawLine(Pens.Orange, gxl, 0, gxr, 0)
@@ -783,6 +791,7 @@ Partial Public Class maincad
         ' Above scale 0.04 the font size is cut in proportion, so the on-screen text size stays
         ' fixed. For example, at 0.08 the size becomes 125.
         If scaleFactor > 0.04 Then MOJI = Fix(MOJI * 0.04 / scaleFactor)
+        fnt.Dispose()
         fnt = New Font("ＭＳ Ｐゴシック", MOJI, FontStyle.Regular)
 
         ' Y0 is drawn only when the origin's row lies inside the plan area.
@@ -810,6 +819,7 @@ Partial Public Class maincad
             ' The floor label is drawn only when X0 is, and it uses a larger font.
             MOJI = 350
             If scaleFactor > 0.04 Then MOJI = Fix(MOJI * 0.04 / scaleFactor)
+            fnt.Dispose()
             fnt = New Font("ＭＳ Ｐゴシック", MOJI, FontStyle.Regular)
 
             ' Kaisu 4 is shown as the roof floor. Any value outside 1 to 4 leaves s as "X0", which
@@ -828,6 +838,7 @@ Partial Public Class maincad
 
         MOJI = 200
         If scaleFactor > 0.04 Then MOJI = Fix(MOJI * 0.04 / scaleFactor)
+        fnt.Dispose()
         fnt = New Font("ＭＳ Ｐゴシック", MOJI, FontStyle.Regular)
 
         ' X軸横座標数字
@@ -896,6 +907,7 @@ Partial Public Class maincad
         ' This restores the Y-up orientation, so g is left in model coordinates with the same
         ' transform it had before the labels.
         g.ScaleTransform(1, -1)
+        fnt.Dispose()
 
         '入力中の面積ライン
         If TakakuNyurokuChk = True Then SankakuPaint2()
