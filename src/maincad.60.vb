@@ -566,11 +566,14 @@ Partial Public Class maincad
             ' Binary mode writes the buffers back to back in the order below. The reader must read
             ' BufData1 to BufData4 in this same order.
             FileOpen(fileNO, strFpath2, OpenMode.Binary, OpenAccess.Write)
-            FilePut(fileNO, BufData1)
-            FilePut(fileNO, BufData2)
-            FilePut(fileNO, BufData3)
-            FilePut(fileNO, BufData4)
-            FileClose(fileNO)
+            Try
+                FilePut(fileNO, BufData1)
+                FilePut(fileNO, BufData2)
+                FilePut(fileNO, BufData3)
+                FilePut(fileNO, BufData4)
+            Finally
+                FileClose(fileNO)
+            End Try
             If Dir(strFpath, FileAttribute.Normal) <> "" Then
                 File.Delete(strFpath)
             End If
@@ -581,11 +584,14 @@ Partial Public Class maincad
         Else
             fileNO = FreeFile()
             FileOpen(fileNO, strFpath, OpenMode.Binary, OpenAccess.Write)
-            FilePut(fileNO, BufData1)
-            FilePut(fileNO, BufData2)
-            FilePut(fileNO, BufData3)
-            FilePut(fileNO, BufData4)
-            FileClose(fileNO)
+            Try
+                FilePut(fileNO, BufData1)
+                FilePut(fileNO, BufData2)
+                FilePut(fileNO, BufData3)
+                FilePut(fileNO, BufData4)
+            Finally
+                FileClose(fileNO)
+            End Try
         End If
 
         Cursor.Current = Cursors.Default
