@@ -24,6 +24,9 @@ Partial Public Class maincad
                 '（「はい」が選択された時の処理）
             End If
         End If
+        Dim chkEnabled As Boolean = Panel入力状態.Enabled
+        Dim chkHenshu As Boolean = 編集ToolStripMenuItem.Enabled
+        Dim chkHyoji As Boolean = 表示ToolStripMenuItem.Enabled
         ファイルToolStripMenuItem.Enabled = False
         読込履歴ToolStripMenuItem.Enabled = False
         編集ToolStripMenuItem.Enabled = False
@@ -191,6 +194,7 @@ Partial Public Class maincad
                                       MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = _
                                        Windows.Forms.DialogResult.Yes Then
                                 '（「はい」が選択された時の処理）
+                                旧ロック解放()
                                 HAYAIMONOGATI = True
                                 ' This takes ownership of the existing lock without rewriting it,
                                 ' so its date and time stay from the earlier open.
@@ -209,6 +213,7 @@ Partial Public Class maincad
                     "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = _
                               Windows.Forms.DialogResult.Yes Then
                             '（「はい」が選択された時の処理）
+                            旧ロック解放()
                             HAYAIMONOGATI = False
                             KanriPCname = YomikomiFileName
                         Else
@@ -260,6 +265,7 @@ Partial Public Class maincad
             ' The view and the overview checks are reset before FileNew, and the reader runs after
             ' it, so data from the previous project is not merged in.
             FileNew()
+            chkEnabled = False : chkHenshu = False : chkHyoji = False
 
             FileName = ""
             If LCase(Microsoft.VisualBasic.Right(OpenFileDialog1.FileName, 4)) = "tkcn" Then
@@ -328,6 +334,9 @@ Partial Public Class maincad
             ToolStrip1.Enabled = True
             main_bord.Enabled = True
             TabControl1.Enabled = True
+            Panel入力状態.Enabled = chkEnabled
+            編集ToolStripMenuItem.Enabled = chkHenshu
+            表示ToolStripMenuItem.Enabled = chkHyoji
 
             Exit Sub
         End If
@@ -350,6 +359,9 @@ gamengettei:
         ToolStrip1.Enabled = True
         main_bord.Enabled = True
         TabControl1.Enabled = True
+        Panel入力状態.Enabled = chkEnabled
+        編集ToolStripMenuItem.Enabled = chkHenshu
+        表示ToolStripMenuItem.Enabled = chkHyoji
         Me.Panel設計概要.Focus()
         Exit Sub
 
@@ -469,10 +481,6 @@ gamengettei:
             TabControl1.Enabled = False
         End If
 
-        ' Both flags are cleared before the dialog opens, so they stay cleared even when the user
-        ' cancels.
-        HozonCHK = False
-        GaiyoSetteiCHK = False
         SaveFileDialog1.OverwritePrompt = True
         ' Only FileChk 2 sets up the folder, filter and suggested name. Any other value opens the
         ' dialog with whatever settings it already had.
@@ -575,6 +583,7 @@ gamengettei:
                         GoTo SaveHousiki
                     ElseIf Hostname = ZZ(0) Then
                         ' A lock left by this same PC is taken over and the save goes ahead.
+                        旧ロック解放()
                         HAYAIMONOGATI = True
                         KanriPCname = YomikomiFileName
                     ElseIf Hostname <> ZZ(0) Then
@@ -587,6 +596,10 @@ gamengettei:
 SaveHousiki:
 
                 savefileALL()
+                ' Both flags are cleared only once the file is written, so a cancelled or refused
+                ' save keeps the unsaved-data warning.
+                HozonCHK = False
+                GaiyoSetteiCHK = False
                 RirekiName = Trim(SaveFileDialog1.FileName)
                 読込リスト作成()
                 履歴リスト読込()

@@ -214,8 +214,6 @@ bbbbbbbb:
         End If
 
 
-        HozonCHK = False
-        GaiyoSetteiCHK = False
         HozonTime = 0
         ' If the saved drive or folder is missing, savefileALL is skipped. The jump still lands on
         ' the code that re-enables the controls.
@@ -226,6 +224,8 @@ bbbbbbbb:
         End If
 
         savefileALL()
+        HozonCHK = False
+        GaiyoSetteiCHK = False
 
 bbbb:
 

@@ -128,7 +128,12 @@ Public Class FileTests
         Dim path = d & "\二階建.tkcn"
         二階建を作る(m)
 
+        ' A cancelled save-as keeps the unsaved-data mark; the save clears it.
+        Module1.HozonCHK = True
+        ダイアログで(m.SaveFileDialog1, Nothing, Sub() m.名前を付けて保存ToolStripMenuItem.PerformClick())
+        Assert.True(Module1.HozonCHK)
         ダイアログで(m.SaveFileDialog1, path, Sub() m.名前を付けて保存ToolStripMenuItem.PerformClick())
+        Assert.False(Module1.HozonCHK)
         Assert.True(IO.File.Exists(path))
         Assert.True(IO.File.Exists(d & "\二階建.$tkc"))
         Assert.Equal("二階建.tkcn", Module1.FileName)
@@ -188,6 +193,14 @@ Public Class FileTests
         Assert.Equal(d, Module1.DATADRIVE)
         Assert.Contains("開く.tkcn", m.Text)
         Assert.True(m.ファイルToolStripMenuItem.Enabled)
+
+        ' Another project, which another PC holds, opened read-only: this PC's lock of the first goes.
+        Dim other = 保存済みの二階建(m, d, "別.tkcn")
+        IO.File.WriteAllLines(d & "\別.$tkc", {"他のＰＣ", "2026年1月1日", "9:00:00"})
+        ダイアログで(m.OpenFileDialog1, other, Sub() m.開くToolStripMenuItem.PerformClick())
+        Assert.True(Saw("既に、他のＰＣで、開いています。"))
+        Assert.False(IO.File.Exists(lockFile))
+        Boxes.Clear()
 
         IO.File.WriteAllLines(lockFile, {"他のＰＣ", "2026年1月1日", "9:00:00"})
         Module1.HAYAIMONOGATI = False
