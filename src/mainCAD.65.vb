@@ -23,6 +23,7 @@ Partial Public Class maincad
         If WX = 0 And WY = 0 And Pvx = 0 And Pvy = 0 Then
             Exit Sub
         End If
+        If 複写容量超過() Then Exit Sub
 
         ' WorkStyle 0 stores a single line starting at PX1, PY1. The later branches need WorkStyle
         ' 4 or 5, so they never overlap with this one.

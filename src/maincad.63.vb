@@ -38,6 +38,11 @@ Partial Public Class maincad
         If WX = 0 And WY = 0 And dx = 0 And dy = 0 Then
             Exit Sub
         End If
+        ' A refused copy also keeps the Enter from reaching 線分等属性移動設定.
+        If 複写容量超過() Then
+            e.SuppressKeyPress = True
+            Exit Sub
+        End If
 
         If (WorkSentakuSyile = 0 Or WorkSentakuSyile = 1 Or WorkSentakuSyile = 3 Or WorkSentakuSyile = 4 Or WorkSentakuSyile = 9 Or WorkSentakuSyile = 10) And WorkStyle = 0 Then
             If ptEnd.X <> -500000 Then
@@ -407,5 +412,25 @@ Partial Public Class maincad
         ToolStrip1.Enabled = True
         Panel属性移動.Visible = False
     End Sub
+
+    ''' <summary>
+    ''' True, after the limit message, when a copy (WorkStyle 5) of the ItijiDataCount rows held
+    ''' would take the table of the kind past its limit: 199 guide lines, 800 beams, else 500.
+    ''' </summary>
+    Private Function 複写容量超過() As Boolean
+        Dim cnt, n As Integer
+        If WorkStyle <> 5 Then Return False
+        種別データ(cnt, HojosenYuseiChk)
+        If HojosenYuseiChk Then
+            n = 199
+        ElseIf WorkSentakuSyile = 4 Then
+            n = 800
+        Else
+            n = 500
+        End If
+        If cnt + ItijiDataCount <= n Then Return False
+        MessageBox.Show("ＤＡＴＡが、許容値に達しています。", "作図不能", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Return True
+    End Function
 #End Region
 End Class

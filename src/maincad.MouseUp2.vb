@@ -154,20 +154,7 @@ Partial Public Class maincad
                         Console.Beep()
                         Exit Sub
                     End If
-                    If WorkStyle = 5 Then
-                        種別データ(cnt, HojosenYuseiChk)
-                        If HojosenYuseiChk Then
-                            n = 199
-                        ElseIf WorkSentakuSyile = 4 Then
-                            n = 800
-                        Else
-                            n = 500
-                        End If
-                        If cnt + ItijiDataCount > n Then
-                            MessageBox.Show("ＤＡＴＡが、許容値に達しています。", "作図不能", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Exit Sub
-                        End If
-                    End If
+                    If 複写容量超過() Then Exit Sub
                     If ptEnd.X <> -500000 Then DrawRubberLine(ptStart, ptEnd)
                     ptEnd.X = -500000
                     ptEnd.Y = -500000

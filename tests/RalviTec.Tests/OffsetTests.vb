@@ -60,6 +60,18 @@ Public Class OffsetTests
         Assert.Equal({910.0, 1820.0, 910.0, 1820.0}, Column(1))
         Assert.False(m.Panel属性移動.Visible)
 
+        ' A copy that would take the columns past the 500 a copy may reach is refused, and nothing is written.
+        For r = 2 To 499
+            BoardTests.PutRow(Module1.HashiraData, r, 1, 5000 + r, 5000, 5000 + r, 5000, "101  柱")
+        Next
+        Module1.HashiraCount = 500
+        Drag(m, 0, 0, 1820, 1820)
+        m.Text属性移動Ｙ.Text = "910"
+        Enter(m.Text属性移動Ｙ)
+        Assert.True(Saw("ＤＡＴＡが、許容値に達しています。"))
+        Assert.Equal(500, Module1.HashiraCount)
+        Module1.HashiraCount = 2
+
         ' 面積ライン: only the carriage return's KeyPress ends the guide line typed after the first click.
         Answering(Sub() m.RadioButton床面積.Checked = True)
         Answering(Sub() m.RadioButton補助線.Checked = True)
