@@ -203,6 +203,7 @@ Partial Public Class maincad
         ' and each case shows its own group again.
         ToolStripSeparator18.Visible = False
         全部材一括表示ToolStripMenuItem.Visible = False
+        全部材一括表示ToolStripMenuItem.Enabled = True
         壁同時表示ToolStripMenuItem.Visible = False
         横架材入力時床材表示有ToolStripMenuItem.Visible = False
         柱部材寸法表示ToolStripMenuItem.Visible = False
@@ -1021,7 +1022,7 @@ Partial Public Class maincad
                 'パネル切り替え
                 Panel上下階枠.Visible = True
                 RadioButton下階.Enabled = True
-                RadioButton当階.Checked = True
+                If RadioButton上階.Checked = False Then RadioButton当階.Checked = True
                 RadioButton制震壁.Checked = True
                 If Mkakuhuku = 1 Then
                     List接合部ＩＤ一覧.Width = main_bord.Width / 4
