@@ -1230,9 +1230,10 @@ Partial Public Class maincad
 
             SW.Close()
         Catch ex As Exception
-            ' Any exception while writing only shows its message. Execution then continues to the
-            ' copy and the completion message below.
+            ' Any exception while writing shows its message and ends the sub, so the copy and the
+            ' completion message below are skipped.
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         '
@@ -1240,14 +1241,11 @@ Partial Public Class maincad
         '
 
         If System.IO.Directory.Exists(CurDir2) And Not FozonHenkoChk Then
-            ' Copying and then deleting acts as a move that overwrites the target. This also runs
-            ' after a caught write error, so File.Copy can throw here if the temporary file was
-            ' never created.
+            ' Copying and then deleting acts as a move that overwrites the target.
             System.IO.File.Copy(FileName, CurDir1, True)
             System.IO.File.Delete(FileName)
         End If
-        ' This message appears whenever execution reaches this point, including after a caught
-        ' write error.
+        ' This message appears only after the file has been written without a caught error.
         System.Windows.Forms.MessageBox.Show("wallstatデータ出力が、完了しました。", "情報", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
     End Sub
 End Class
