@@ -3,9 +3,9 @@ Partial Public Class maincad
 
     Private Sub Button階高一括変更_Click(sender As Object, e As EventArgs) Handles Button階高一括変更.Click
 
-        ' Returns without asking when all eight of these counts are zero; SeisinCount is not part
+        ' Returns without asking when all nine of these counts are zero; SeisinCount is part
         ' of this check.
-        If YukaCount = 0 And Yuka2Count = 0 And Kabe1Count = 0 And Kabe2Count = 0 And Kabe3Count = 0 And HashiraCount = 0 And SujikaiCount = 0 And OukaZaiCount = 0 Then Exit Sub
+        If YukaCount = 0 And Yuka2Count = 0 And Kabe1Count = 0 And Kabe2Count = 0 And Kabe3Count = 0 And HashiraCount = 0 And SujikaiCount = 0 And OukaZaiCount = 0 And SeisinCount = 0 Then Exit Sub
 
         Dim msg As String
         Dim ret As Integer
@@ -198,8 +198,8 @@ Partial Public Class maincad
         End If
         '真束
         If SeisinCount <> 0 Then
-            ' This loop runs whenever SeisinCount is non-zero, even though the guard at the top
-            ' did not test that count.
+            ' This loop runs whenever SeisinCount is non-zero, a count the guard at the top
+            ' also tests.
             For i = 0 To SeisinCount - 1
                 If SeisinData(i, 0) = 1 Then
                     If SeisinData(i, 14) = 100 Then
