@@ -7,7 +7,7 @@ Partial Public Class maincad
         Dim i As Integer
 
         ' The prompt is skipped when all of these counts are zero.
-        If YukaCount = 0 And Yuka2Count = 0 And Kabe1Count = 0 And Kabe2Count = 0 And Kabe3Count = 0 And HashiraCount = 0 And SujikaiCount = 0 And OukaZaiCount = 0 Then Exit Sub
+        If YukaCount = 0 And Yuka2Count = 0 And Kabe1Count = 0 And Kabe2Count = 0 And Kabe3Count = 0 And HashiraCount = 0 And SujikaiCount = 0 And OukaZaiCount = 0 And SeisinCount = 0 Then Exit Sub
         ' Yes is the default button here, while the save prompt defaults to No.
         If MessageBox.Show("読込んだＤＡＴＡの内容を、" & vbCr &
                            "「部材初期値」の内容に一括変更します。" & vbCr & vbCr &
