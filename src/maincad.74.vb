@@ -503,12 +503,14 @@ KaikoMsg:
             RadioButton平行複写.Enabled = False
             ToolStrip補助線.Checked = False
             ToolStrip補助線.Image = My.Resources.Hojosen01
+            補助線全削除ToolStripMenuItem.Enabled = False
         Else
             補助線表示ToolStripMenuItem.Checked = True
             RadioButton補助線.Enabled = True
             RadioButton平行複写.Enabled = True
             ToolStrip補助線.Checked = True
             ToolStrip補助線.Image = My.Resources.Hojosen02
+            補助線全削除ToolStripMenuItem.Enabled = True
         End If
         GamenSaihyoji()
         全ライン整理()
