@@ -318,6 +318,7 @@ NEXT_OUKAZAI2:
 
                 '２－２階柱頭の横架材のチェック
             ElseIf HashiraData(hi, 0) = 2 Then
+                kstk = 1
                 For oi = 0 To OukaZaiCount - 1
                     Hyouban = OukaZaiData(oi, 17)
                     If Hyouban = "True" Then
@@ -431,7 +432,7 @@ NEXT_OUKAZAI2:
 NEXT_OUKAZAI3:
                 Next
 
-                ' No type-2 member carries this column's head, so kstk is still 0 at EXIT_LOOP.
+                ' No type-2 member carries this column, so kstk is still 1 at EXIT_LOOP.
                 GoTo EXIT_LOOP
 
 ' Reached only from a matched head. If no foot member matches, kstk stays 2 at EXIT_LOOP.
@@ -557,6 +558,7 @@ NEXT_OUKAZAI6:
                 GoTo EXIT_LOOP
                 '３－２階柱頭のチェック
             ElseIf HashiraData(hi, 0) = 3 Then
+                kstk = 3
                 For oi = 0 To OukaZaiCount - 1
                     Hyouban = OukaZaiData(oi, 17)
                     If Hyouban = "True" Then
@@ -663,7 +665,7 @@ NEXT_OUKAZAI6:
 NEXT_OUKAZAI4:
                 Next
 
-                ' No type-3 member carries this column's head, so kstk is still 0 at EXIT_LOOP.
+                ' No type-3 member carries this column, so kstk is still 3 at EXIT_LOOP.
                 GoTo EXIT_LOOP
 
 ' Reached only from a matched third-floor head. A failure here leaves kstk at 4.
@@ -788,10 +790,10 @@ DO_NEXT:
         ' Every column passed: leave with no message and without touching HenkanTyusiChk.
         Exit Sub
 EXIT_LOOP:
-        ' kstk tells how far the failing column got. It is 0 when the column's first search found
-        ' nothing, whatever its floor. It is 2 or 4 when a second- or third-floor head matched but
-        ' the foot did not. kstk 1, 3 and 5 are each set just before GoTo DO_NEXT. The coordinates
-        ' shown are the column's (1) and (2).
+        ' kstk tells how far the failing column got. It is 0, 1 or 3 when the first search of a
+        ' first-, second- or third-floor column found nothing. It is 2 or 4 when a second- or
+        ' third-floor head matched but the foot did not. The coordinates shown are the column's
+        ' (1) and (2).
         If kstk = 0 Then
             MessageBox.Show("１階柱頭で、横架材に接続されていない箇所があります。" & vbCr & vbCr & "座標： X = " & HashiraData(hi, 1) & "   Y = " & HashiraData(hi, 2), "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         ElseIf kstk = 1 Then
