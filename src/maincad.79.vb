@@ -309,17 +309,19 @@ YukaNasif2:
                         ' A near-zero determinant means the edge is parallel to the ray (a
                         ' horizontal edge). It has no single crossing, so it is skipped.
                         If System.Math.Abs(DB) < EPS Then Continue For
+                        ' An edge counts only when one end lies above the ray and the other at or
+                        ' below it, so a vertex lying on the ray is counted once.
+                        If (aaaY(JQ) > Y10) = (aaaY(JQ + 1) > Y10) Then Continue For
                         ' The crossing is found by Cramer's rule and truncated toward zero to 0.1,
                         ' so 123.456 becomes 123.4. Index 30 is scratch space.
                         aaaX(30) = Fix((LineABC2 * LineABC6 - LineABC5 * LineABC3) / DB * 10) / 10
                         aaaY(30) = Fix((LineABC4 * LineABC3 - LineABC1 * LineABC6) / DB * 10) / 10
                         ' A vertical edge is tested on Y only. Other edges must hold the crossing
-                        ' within both their X and Y spans. An edge running toward larger values
-                        ' includes both endpoints, and one running toward smaller values excludes
-                        ' both.
+                        ' within both their X and Y spans. Both endpoints are included in either
+                        ' direction.
                         If aaaX(JQ) = aaaX(JQ + 1) Then
                             If (aaaY(JQ) <= aaaY(JQ + 1) And aaaY(JQ) <= aaaY(30) And aaaY(30) <= aaaY(JQ + 1)) Then
-                            ElseIf (aaaY(JQ) > aaaY(JQ + 1) And aaaY(JQ) > aaaY(30) And aaaY(30) > aaaY(JQ + 1)) Then
+                            ElseIf (aaaY(JQ) > aaaY(JQ + 1) And aaaY(JQ) >= aaaY(30) And aaaY(30) >= aaaY(JQ + 1)) Then
                             Else
                                 Continue For
                             End If
@@ -327,15 +329,15 @@ YukaNasif2:
                             If (aaaX(JQ) <= aaaX(JQ + 1) And aaaX(JQ) <= aaaX(30) And aaaX(30) <= aaaX(JQ + 1)) Then
                                 If (aaaY(JQ) <= aaaY(JQ + 1) And aaaY(JQ) <= aaaY(30) And aaaY(30) <= aaaY(JQ + 1)) Then
                                 Else
-                                    If (aaaY(JQ) > aaaY(JQ + 1) And aaaY(JQ) > aaaY(30) And aaaY(30) > aaaY(JQ + 1)) Then
+                                    If (aaaY(JQ) > aaaY(JQ + 1) And aaaY(JQ) >= aaaY(30) And aaaY(30) >= aaaY(JQ + 1)) Then
                                     Else
                                         Continue For
                                     End If
                                 End If
-                            ElseIf (aaaX(JQ) > aaaX(JQ + 1) And aaaX(JQ) > aaaX(30) And aaaX(30) > aaaX(JQ + 1)) Then
+                            ElseIf (aaaX(JQ) > aaaX(JQ + 1) And aaaX(JQ) >= aaaX(30) And aaaX(30) >= aaaX(JQ + 1)) Then
                                 If (aaaY(JQ) <= aaaY(JQ + 1) And aaaY(JQ) <= aaaY(30) And aaaY(30) <= aaaY(JQ + 1)) Then
                                 Else
-                                    If (aaaY(JQ) > aaaY(JQ + 1) And aaaY(JQ) > aaaY(30) And aaaY(30) > aaaY(JQ + 1)) Then
+                                    If (aaaY(JQ) > aaaY(JQ + 1) And aaaY(JQ) >= aaaY(30) And aaaY(30) >= aaaY(JQ + 1)) Then
                                     Else
                                         Continue For
                                     End If
