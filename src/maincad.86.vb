@@ -78,7 +78,7 @@ Partial Public Class maincad
                     ' kk was just cleared for this opening. It records that a wall-1 row, or the
                     ' first wall-2 row, has already contributed, which switches on the duplicate
                     ' checks below. It never carries over from the previous opening.
-                    If Kabe1Count <= 0 Then
+                    If Kabe1Count <> 0 Then
                         For k = 0 To Kabe1Count - 1 '元壁線
                             ' A row qualifies when it is on face s, its column 14 is above 1.0, it
                             ' is itself horizontal, and its second coordinate is within SakuzuGosa
@@ -236,7 +236,7 @@ Partial Public Class maincad
                     End If
                     '        壁情報データ１を計算するかどうか調べる
                     kk = 0
-                    If Kabe1Count <= 0 Then
+                    If Kabe1Count <> 0 Then
                         For k = 0 To Kabe1Count - 1 '元壁線
                             If Kabe1Data(k, 0) = s And Val(Kabe1Data(k, 14)) > 1.0 And KabetyoData(i, 1) - SakuzuGosa <= Kabe1Data(k, 1) And KabetyoData(i, 1) + SakuzuGosa >= Kabe1Data(k, 1) And Kabe1Data(k, 1) = Kabe1Data(k, 4) Then
                                 If Val(Kabe1Data(k, 2)) < Val(Kabe1Data(k, 5)) Then
@@ -255,7 +255,7 @@ Partial Public Class maincad
                     End If
 
                     '        壁情報データ２を計算するかどうか調べる
-                    If Kabe2Count <= 0 Then
+                    If Kabe2Count <> 0 Then
                         For k = 0 To Kabe2Count - 1 '副壁線1
                             If Kabe2Data(k, 0) = s And Val(Kabe2Data(k, 14)) > 1.0 And KabetyoData(i, 1) - SakuzuGosa <= Kabe2Data(k, 1) And KabetyoData(i, 1) + SakuzuGosa >= Kabe2Data(k, 1) And Kabe2Data(k, 1) = Kabe2Data(k, 4) Then
                                 If Val(Kabe2Data(k, 2)) < Val(Kabe2Data(k, 5)) Then
@@ -293,7 +293,7 @@ Partial Public Class maincad
                         Next
                     End If
                     '        壁情報データ３を計算するかどうか調べる
-                    If Kabe3Count <= 0 Then
+                    If Kabe3Count <> 0 Then
                         For k = 0 To Kabe3Count - 1 '副壁線2
                             If Kabe3Data(k, 0) = s And Val(Kabe3Data(k, 14)) > 1.0 And KabetyoData(i, 1) - SakuzuGosa <= Kabe3Data(k, 1) And KabetyoData(i, 1) + SakuzuGosa >= Kabe3Data(k, 1) And Kabe3Data(k, 1) = Kabe3Data(k, 4) Then
                                 If Val(Kabe3Data(k, 2)) < Val(Kabe3Data(k, 5)) Then
@@ -361,7 +361,7 @@ Partial Public Class maincad
                         End If
                         '       壁情報データ１を計算するかどうか調べる
                         kk = 0
-                        If Kabe1Count <= 0 Then
+                        If Kabe1Count <> 0 Then
                             For k = 0 To Kabe1Count - 1 '元壁線
                                 If Kabe1Data(k, 0) = s And Val(Kabe1Data(k, 14)) > 1.0 Then
                                     '         線分の計算する部分を求める
@@ -374,13 +374,13 @@ Partial Public Class maincad
                                         ' Both of the wall's second coordinates must lie in the
                                         ' band from kx(2) - SakuzuGosa to kx(5) + SakuzuGosa.
                                         If kx(2) - SakuzuGosa <= kx1(2) And kx(5) + SakuzuGosa >= kx1(2) And kx(2) - SakuzuGosa <= kx1(5) And kx(5) + SakuzuGosa >= kx1(5) Then
-                                            ' aa is (kx(4) - kx(1)) / (kx(5) - kx(2)), truncated
+                                            ' aa is (kx(5) - kx(2)) / (kx(4) - kx(1)), truncated
                                             ' toward zero to three decimals. Example: 1000 over
                                             ' 300 gives 3333.33 after the × 1000, Fix gives 3333,
-                                            ' so aa = 3.333. Equal second coordinates were taken
-                                            ' by the horizontal branch above, so kx(5) and kx(2)
+                                            ' so aa = 3.333. Equal first coordinates were taken
+                                            ' by the vertical branch above, so kx(4) and kx(1)
                                             ' differ here.
-                                            aa = Fix(((Val(kx(4)) - Val(kx(1))) * 1000) / (Val(kx(5)) - Val(kx(2)))) / 1000
+                                            aa = Fix(((Val(kx(5)) - Val(kx(2))) * 1000) / (Val(kx(4)) - Val(kx(1)))) / 1000
                                             ' There are three placements of the wall. It may start
                                             ' at the opening's first point (within SakuzuGosa),
                                             ' start at its second point, or sit anywhere else, in
@@ -428,7 +428,7 @@ Partial Public Class maincad
                             Next
                         End If
                         '       壁情報データ２を計算するかどうか調べる
-                        If Kabe2Count <= 0 Then
+                        If Kabe2Count <> 0 Then
                             For k = 0 To Kabe2Count - 1 '副壁線1
                                 If Kabe2Data(k, 0) = s And Val(Kabe2Data(k, 14)) > 1.0 Then
                                     '         線分の計算する部分を求める
@@ -439,7 +439,7 @@ Partial Public Class maincad
                                             kx1(1) = Kabe2Data(k, 4) : kx1(2) = Kabe2Data(k, 5) : kx1(4) = Kabe2Data(k, 1) : kx1(5) = Kabe2Data(k, 2)
                                         End If
                                         If kx(2) - SakuzuGosa <= kx1(2) And kx(5) + SakuzuGosa >= kx1(2) And kx(2) - SakuzuGosa <= kx1(5) And kx(5) + SakuzuGosa >= kx1(5) Then
-                                            aa = Fix(((Val(kx(4)) - Val(kx(1))) * 1000) / (Val(kx(5)) - Val(kx(2)))) / 1000
+                                            aa = Fix(((Val(kx(5)) - Val(kx(2))) * 1000) / (Val(kx(4)) - Val(kx(1)))) / 1000
                                             If Val(kx1(1)) >= Val(kx(1)) - SakuzuGosa And Val(kx1(1)) <= Val(kx(1)) + SakuzuGosa And Val(kx1(2)) >= Val(kx(2)) - SakuzuGosa And Val(kx1(2)) <= Val(kx(2)) + SakuzuGosa Then
                                                 xx20 = Val(kx1(4)) - Val(kx(1))
                                                 xx21 = Fix((xx20 * aa + Val(kx(2))) * 10) / 10
@@ -473,12 +473,12 @@ Partial Public Class maincad
                                                     ' the row to be skipped; there is no SakuzuGosa
                                                     ' margin in this comparison.
                                                     If Kabe1Data(L, 0) = s Then
-                                                        If Kabe1Data(k, 1) < Kabe1Data(k, 4) Then
-                                                            If kx1(1) = Kabe1Data(k, 1) And kx1(2) = Kabe1Data(k, 2) And kx1(4) = Kabe1Data(k, 4) And kx1(5) = Kabe1Data(k, 5) Then
+                                                        If Kabe1Data(L, 1) < Kabe1Data(L, 4) Then
+                                                            If kx1(1) = Kabe1Data(L, 1) And kx1(2) = Kabe1Data(L, 2) And kx1(4) = Kabe1Data(L, 4) And kx1(5) = Kabe1Data(L, 5) Then
                                                                 GoTo 35000
                                                             End If
                                                         Else
-                                                            If kx1(1) = Kabe1Data(k, 4) And kx1(2) = Kabe1Data(k, 5) And kx1(4) = Kabe1Data(k, 1) And kx1(5) = Kabe1Data(k, 2) Then
+                                                            If kx1(1) = Kabe1Data(L, 4) And kx1(2) = Kabe1Data(L, 5) And kx1(4) = Kabe1Data(L, 1) And kx1(5) = Kabe1Data(L, 2) Then
                                                                 GoTo 35000
                                                             End If
                                                         End If
@@ -495,7 +495,7 @@ Partial Public Class maincad
 
                         End If
                         '        壁情報データ３を計算するかどうか調べる
-                        If Kabe3Count <= 0 Then
+                        If Kabe3Count <> 0 Then
                             For k = 0 To Kabe3Count - 1 '副壁線2
                                 If Kabe3Data(k, 0) = s And Val(Kabe3Data(k, 14)) > 1.0 Then
                                     '         線分の計算する部分を求める
@@ -506,7 +506,7 @@ Partial Public Class maincad
                                             kx1(1) = Kabe3Data(k, 4) : kx1(2) = Kabe3Data(k, 5) : kx1(4) = Kabe3Data(k, 1) : kx1(5) = Kabe3Data(k, 2)
                                         End If
                                         If kx(2) - SakuzuGosa <= kx1(2) And kx(5) + SakuzuGosa >= kx1(2) And kx(2) - SakuzuGosa <= kx1(5) And kx(5) + SakuzuGosa >= kx1(5) Then
-                                            aa = Fix(((Val(kx(4)) - Val(kx(1))) * 1000) / (Val(kx(5)) - Val(kx(2)))) / 1000
+                                            aa = Fix(((Val(kx(5)) - Val(kx(2))) * 1000) / (Val(kx(4)) - Val(kx(1)))) / 1000
                                             If Val(kx1(1)) >= Val(kx(1)) - SakuzuGosa And Val(kx1(1)) <= Val(kx(1)) + SakuzuGosa And Val(kx1(2)) >= Val(kx(2)) - SakuzuGosa And Val(kx1(2)) <= Val(kx(2)) + SakuzuGosa Then
                                                 xx20 = Val(kx1(4)) - Val(kx(1))
                                                 xx21 = Fix((xx20 * aa + Val(kx(2))) * 10) / 10
@@ -534,12 +534,12 @@ Partial Public Class maincad
                                                 '          壁情報データ1と壁情報データ3が重なる場合
                                                 For L = 0 To Kabe1Count - 1
                                                     If Kabe1Data(L, 0) = s Then
-                                                        If Kabe1Data(k, 1) < Kabe1Data(k, 4) Then
-                                                            If kx1(1) = Kabe1Data(k, 1) And kx1(2) = Kabe1Data(k, 2) And kx1(4) = Kabe1Data(k, 4) And kx1(5) = Kabe1Data(k, 5) Then
+                                                        If Kabe1Data(L, 1) < Kabe1Data(L, 4) Then
+                                                            If kx1(1) = Kabe1Data(L, 1) And kx1(2) = Kabe1Data(L, 2) And kx1(4) = Kabe1Data(L, 4) And kx1(5) = Kabe1Data(L, 5) Then
                                                                 GoTo 31000
                                                             End If
                                                         Else
-                                                            If kx1(1) = Kabe1Data(k, 4) And kx1(2) = Kabe1Data(k, 5) And kx1(4) = Kabe1Data(k, 1) And kx1(5) = Kabe1Data(k, 2) Then
+                                                            If kx1(1) = Kabe1Data(L, 4) And kx1(2) = Kabe1Data(L, 5) And kx1(4) = Kabe1Data(L, 1) And kx1(5) = Kabe1Data(L, 2) Then
                                                                 GoTo 31000
                                                             End If
                                                         End If
@@ -547,12 +547,12 @@ Partial Public Class maincad
                                                 Next
                                                 For L = 0 To Kabe2Count - 1
                                                     If Kabe2Data(L, 0) = s Then
-                                                        If Kabe2Data(k, 1) < Kabe2Data(k, 4) Then
-                                                            If kx1(1) = Kabe2Data(k, 1) And kx1(2) = Kabe2Data(k, 2) And kx1(4) = Kabe2Data(k, 4) And kx1(5) = Kabe2Data(k, 5) Then
+                                                        If Kabe2Data(L, 1) < Kabe2Data(L, 4) Then
+                                                            If kx1(1) = Kabe2Data(L, 1) And kx1(2) = Kabe2Data(L, 2) And kx1(4) = Kabe2Data(L, 4) And kx1(5) = Kabe2Data(L, 5) Then
                                                                 GoTo 31000
                                                             End If
                                                         Else
-                                                            If kx1(1) = Kabe2Data(k, 4) And kx1(2) = Kabe2Data(k, 5) And kx1(4) = Kabe2Data(k, 1) And kx1(5) = Kabe2Data(k, 2) Then
+                                                            If kx1(1) = Kabe2Data(L, 4) And kx1(2) = Kabe2Data(L, 5) And kx1(4) = Kabe2Data(L, 1) And kx1(5) = Kabe2Data(L, 2) Then
                                                                 GoTo 31000
                                                             End If
                                                         End If
@@ -578,7 +578,7 @@ Partial Public Class maincad
                         End If
                         '       壁情報データ１を計算するかどうか調べる
                         kk = 0
-                        If Kabe1Count <= 0 Then
+                        If Kabe1Count <> 0 Then
                             For k = 0 To Kabe1Count - 1 '元壁線
                                 If Kabe1Data(k, 0) = s And Val(Kabe1Data(k, 14)) > 1.0 Then
                                     '         線分の計算する部分を求める
@@ -630,7 +630,7 @@ Partial Public Class maincad
                             Next
                         End If
                         '       壁情報データ２を計算するかどうか調べる
-                        If Kabe2Count <= 0 Then
+                        If Kabe2Count <> 0 Then
                             For k = 0 To Kabe2Count - 1 '副壁線1
                                 If Kabe2Data(k, 0) = s And Val(Kabe2Data(k, 14)) > 1.0 Then
                                     '         線分の計算する部分を求める
@@ -669,12 +669,12 @@ Partial Public Class maincad
                                                 '              壁情報データ２同士が重なってしまう場合
                                                 For L = 0 To Kabe1Count - 1
                                                     If Kabe1Data(L, 0) = s Then
-                                                        If Kabe1Data(k, 1) < Kabe1Data(k, 4) Then
-                                                            If kx1(1) = Kabe1Data(k, 1) And kx1(2) = Kabe1Data(k, 2) And kx1(4) = Kabe1Data(k, 4) And kx1(5) = Kabe1Data(k, 5) Then
+                                                        If Kabe1Data(L, 1) < Kabe1Data(L, 4) Then
+                                                            If kx1(1) = Kabe1Data(L, 1) And kx1(2) = Kabe1Data(L, 2) And kx1(4) = Kabe1Data(L, 4) And kx1(5) = Kabe1Data(L, 5) Then
                                                                 GoTo 35500
                                                             End If
                                                         Else
-                                                            If kx1(1) = Kabe1Data(k, 4) And kx1(2) = Kabe1Data(k, 5) And kx1(4) = Kabe1Data(k, 1) And kx1(5) = Kabe1Data(k, 2) Then
+                                                            If kx1(1) = Kabe1Data(L, 4) And kx1(2) = Kabe1Data(L, 5) And kx1(4) = Kabe1Data(L, 1) And kx1(5) = Kabe1Data(L, 2) Then
                                                                 GoTo 35500
                                                             End If
                                                         End If
@@ -690,7 +690,7 @@ Partial Public Class maincad
                             Next
                         End If
                         '        壁情報データ３を計算するかどうか調べる
-                        If Kabe3Count <= 0 Then
+                        If Kabe3Count <> 0 Then
                             For k = 0 To Kabe3Count - 1 '副壁線2
                                 If Kabe3Data(k, 0) = s And Val(Kabe3Data(k, 14)) > 1.0 Then
                                     '         線分の計算する部分を求める
@@ -727,25 +727,25 @@ Partial Public Class maincad
                                                 '        壁情報データ1と壁情報データ3が重なる場合
                                                 For L = 0 To Kabe1Count - 1
                                                     If Kabe1Data(L, 0) = s Then
-                                                        If Kabe1Data(k, 1) < Kabe1Data(k, 4) Then
-                                                            If kx1(1) = Kabe1Data(k, 1) And kx1(2) = Kabe1Data(k, 2) And kx1(4) = Kabe1Data(k, 4) And kx1(5) = Kabe1Data(k, 5) Then
+                                                        If Kabe1Data(L, 1) < Kabe1Data(L, 4) Then
+                                                            If kx1(1) = Kabe1Data(L, 1) And kx1(2) = Kabe1Data(L, 2) And kx1(4) = Kabe1Data(L, 4) And kx1(5) = Kabe1Data(L, 5) Then
                                                                 GoTo 31500
                                                             End If
                                                         Else
-                                                            If kx1(1) = Kabe1Data(k, 4) And kx1(2) = Kabe1Data(k, 5) And kx1(4) = Kabe1Data(k, 1) And kx1(5) = Kabe1Data(k, 2) Then
+                                                            If kx1(1) = Kabe1Data(L, 4) And kx1(2) = Kabe1Data(L, 5) And kx1(4) = Kabe1Data(L, 1) And kx1(5) = Kabe1Data(L, 2) Then
                                                                 GoTo 31500
                                                             End If
                                                         End If
                                                     End If
                                                 Next
-                                                For L = 0 To Kabe1Count - 1
-                                                    If Kabe1Data(L, 0) = s Then
-                                                        If Kabe1Data(k, 1) < Kabe1Data(k, 4) Then
-                                                            If kx1(1) = Kabe1Data(k, 1) And kx1(2) = Kabe1Data(k, 2) And kx1(4) = Kabe1Data(k, 4) And kx1(5) = Kabe1Data(k, 5) Then
+                                                For L = 0 To Kabe2Count - 1
+                                                    If Kabe2Data(L, 0) = s Then
+                                                        If Kabe2Data(L, 1) < Kabe2Data(L, 4) Then
+                                                            If kx1(1) = Kabe2Data(L, 1) And kx1(2) = Kabe2Data(L, 2) And kx1(4) = Kabe2Data(L, 4) And kx1(5) = Kabe2Data(L, 5) Then
                                                                 GoTo 31500
                                                             End If
                                                         Else
-                                                            If kx1(1) = Kabe1Data(k, 4) And kx1(2) = Kabe1Data(k, 5) And kx1(4) = Kabe1Data(k, 1) And kx1(5) = Kabe1Data(k, 2) Then
+                                                            If kx1(1) = Kabe2Data(L, 4) And kx1(2) = Kabe2Data(L, 5) And kx1(4) = Kabe2Data(L, 1) And kx1(5) = Kabe2Data(L, 2) Then
                                                                 GoTo 31500
                                                             End If
                                                         End If

@@ -137,6 +137,22 @@ Public Class WeightTests
             Assert.Equal("80.00", m.Text床面積1.Text)
             Assert.Equal("96.00", m.Text床採用重量1.Text)      ' × (0.33 + 0.17 + 0.10 + 0.60)
 
+            ' Opening walls (壁１, kind above 1) on the west outer line and on a slanted inner line
+            ' give their opening areas: length × 建具高.
+            AddWallLine(1, 2, 0, 0, 8000, 6000)
+            Module1.Kabe1Count = 2
+            Module1.Kabe1Data(0, 0) = 1 : Module1.Kabe1Data(0, 1) = 0 : Module1.Kabe1Data(0, 2) = 0
+            Module1.Kabe1Data(0, 4) = 0 : Module1.Kabe1Data(0, 5) = 1820 : Module1.Kabe1Data(0, 9) = 2000 : Module1.Kabe1Data(0, 14) = 2
+            Module1.Kabe1Data(1, 0) = 1 : Module1.Kabe1Data(1, 1) = 0 : Module1.Kabe1Data(1, 2) = 0
+            Module1.Kabe1Data(1, 4) = 4000 : Module1.Kabe1Data(1, 5) = 3000 : Module1.Kabe1Data(1, 9) = 2000 : Module1.Kabe1Data(1, 14) = 2
+            m.Check外壁開口面積率1.Checked = False : m.Check内壁開口面積率1.Checked = False
+            Answering(Sub()
+                          m.Button外壁開口計算1.PerformClick()
+                          m.Button内壁開口計算1.PerformClick()
+                      End Sub)
+            Assert.Equal("3.64", m.Text外壁開口面積1.Text)     ' 1.82 × 2.0
+            Assert.Equal("10.00", m.Text内壁開口面積1.Text)    ' 5.0 × 2.0
+
             m.TabControl1.SelectedTab = m.TabPage1
             Module1.KankyoSettei(491) = ""
             Answering(Sub() m.Button詳細建物重量採用.PerformClick())
@@ -145,7 +161,7 @@ Public Class WeightTests
             Assert.Equal("131.6", m.Text１階建物重量.Text)      ' (60.48 + 10.64) / 2 + 96.00
         Finally
             Module1.ChitairyokuKankyo = loads
-            Module1.MensekiCount = 0 : Module1.KabetyoCount = 0 : Module1.KobetuMensekiCount = 0
+            Module1.MensekiCount = 0 : Module1.KabetyoCount = 0 : Module1.KobetuMensekiCount = 0 : Module1.Kabe1Count = 0
             CloseMain()
         End Try
     End Sub
