@@ -22,9 +22,9 @@ Partial Public Class maincad
 
         ' Nothing is drawn with no braces or with Kaisu 1. Otherwise the floor is Kaisu - 1,
         ' except that with Kaisu 4, Kaidate 0, 1 and 2 pick floors 1, 2 and 3.
-        If SujikaiCount = 0 Then Exit Sub
+        If SujikaiCount = 0 Then PenHosoSujikai1.Dispose() : Exit Sub
 
-        If Kaisu = 1 Then Exit Sub
+        If Kaisu = 1 Then PenHosoSujikai1.Dispose() : Exit Sub
 
         '筋かい表示　2階以上
         If Kaidate = 0 And Kaisu = 4 Then  '地上3階
@@ -315,6 +315,7 @@ Partial Public Class maincad
 
             End If
         Next
+        PenHosoSujikai1.Dispose()
     End Sub
 
 
