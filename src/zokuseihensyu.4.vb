@@ -4,6 +4,7 @@ Partial Public Class zokuseihensyu
     Private Sub zokuseihensyu_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Dim WorkMode As String = ""
+        Dim HojosenChkAtClose As Boolean = HojosenYuseiChk
 
         ' ZokuseiHensyuChk is consumed here and turned into SyuryoChk, which stays set for the
         ' rest of this form's life.
@@ -109,9 +110,9 @@ MODORU:
         End If
 
 
-        If HojosenYuseiChk Then
-            KoFormSettei(5, 0) = Me.Left
-            KoFormSettei(5, 1) = Me.Top
+        If HojosenChkAtClose Then
+            KoFormSettei(6, 0) = Me.Left
+            KoFormSettei(6, 1) = Me.Top
         Else
             ' Position rows: codes 1 and 9 share row 1, 0 uses row 0, 3 uses row 2, 4 uses row 3,
             ' 10 uses row 4 and 15 uses row 5. Any other code saves nothing.
