@@ -173,6 +173,36 @@ Partial Public Class zokuseihensyu
                         MessageBox.Show("壁３の有開口壁ですが、" + Chr(13) + "開口部の寸法が、入力されていません。" + Chr(13) + Chr(13) + "中止します。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                         Exit Sub
                     End If
+                    If WorkStyle = 6 And WWorkLineK >= 0 Then
+                        ' Load-bearing and quasi-load-bearing walls (types 1 and 2) may share a
+                        ' position in any mix. An opening wall may share a position only with
+                        ' another opening wall.
+                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s.Checked = True Or Radio壁仕様2s.Checked = True) Then
+                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s.Checked = True Then
+                            ' The heights are compared as text, so "900" and "900.0" count as
+                            ' different. Frame sizes and member IDs are not compared, because the
+                            ' sub wall takes them from the main panel.
+                            If Text腰壁高.Text <> Text腰壁高s.Text Or Text建具高.Text <> Text建具高s.Text Then
+                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁１・壁２", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Exit Sub
+                            End If
+                        Else
+                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁１・壁２", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Exit Sub
+                        End If
+                    End If
+                    If WorkStyle = 6 And WWorkLineK2 >= 0 Then
+                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s2.Checked = True Or Radio壁仕様2s2.Checked = True) Then
+                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s2.Checked = True Then
+                            If Text腰壁高.Text <> Text腰壁高s2.Text Or Text建具高.Text <> Text建具高s2.Text Then
+                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁１・壁３", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Exit Sub
+                            End If
+                        Else
+                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁１・壁３", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Exit Sub
+                        End If
+                    End If
                     ' The same selection and loop rules as for columns apply to the main wall
                     ' record.
                     flg = 0
@@ -239,25 +269,9 @@ Partial Public Class zokuseihensyu
                     Next i
 
                     ' WWorkLineK indexes the wall at the same position shown in the first sub
-                    ' panel, and a negative value means there is none. This cross-check and save
-                    ' happen only under WorkStyle 6.
+                    ' panel, and a negative value means there is none. This save happens only
+                    ' under WorkStyle 6, after the cross-check made before the loop.
                     If WorkStyle = 6 And WWorkLineK >= 0 Then
-                        ' Load-bearing and quasi-load-bearing walls (types 1 and 2) may share a
-                        ' position in any mix. An opening wall may share a position only with
-                        ' another opening wall.
-                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s.Checked = True Or Radio壁仕様2s.Checked = True) Then
-                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s.Checked = True Then
-                            ' The heights are compared as text, so "900" and "900.0" count as
-                            ' different. Frame sizes and member IDs are not compared, because the
-                            ' sub wall takes them from the main panel.
-                            If Text腰壁高.Text <> Text腰壁高s.Text Or Text建具高.Text <> Text建具高s.Text Then
-                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁１・壁２", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                Exit Sub
-                            End If
-                        Else
-                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁１・壁２", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Exit Sub
-                        End If
                         ' The default button is No. Answering No leaves the sub wall unchanged,
                         ' while the main wall edits already written stay and the drawing is still
                         ' redrawn.
@@ -300,19 +314,8 @@ Partial Public Class zokuseihensyu
                     End If
 
                     ' WWorkLineK2 indexes the wall shown in the second sub panel, and a negative
-                    ' value means there is none. It is checked after the first sub wall has
-                    ' possibly been saved, so an abort here keeps that save.
+                    ' value means there is none. Its cross-check was also made before the loop.
                     If WorkStyle = 6 And WWorkLineK2 >= 0 Then
-                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s2.Checked = True Or Radio壁仕様2s2.Checked = True) Then
-                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s2.Checked = True Then
-                            If Text腰壁高.Text <> Text腰壁高s2.Text Or Text建具高.Text <> Text建具高s2.Text Then
-                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁１・壁３", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                Exit Sub
-                            End If
-                        Else
-                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁１・壁３", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Exit Sub
-                        End If
                         If MessageBox.Show("壁１と同じ位置の壁３仕様の内、次の内容を保存します。" + Chr(13) + "・耐力壁、準耐力壁、有開口壁" + Chr(13) + "・有開口壁の場合、建具高、腰壁高、開口部上下材仕様" + Chr(13) + Chr(13) + "よろしいですか？", "確認　壁１・壁３", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                             Kabe3Data(WWorkLineK2, 7) = Combo壁パラＩＤs2.Text
                             Kabe3Data(WWorkLineK2, 8) = 0
@@ -359,6 +362,30 @@ Partial Public Class zokuseihensyu
                     If Group壁サブ2.Enabled = True And Radio壁仕様3s2.Checked = True And (Text腰壁高s2.Text = "" Or Text建具高s2.Text = "") Then
                         MessageBox.Show("壁３の有開口壁ですが、" + Chr(13) + "開口部の寸法が、入力されていません。" + Chr(13) + Chr(13) + "中止します。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                         Exit Sub
+                    End If
+                    If WorkStyle = 6 And WWorkLineK >= 0 Then
+                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s.Checked = True Or Radio壁仕様2s.Checked = True) Then
+                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s.Checked = True Then
+                            If Text腰壁高.Text <> Text腰壁高s.Text Or Text建具高.Text <> Text建具高s.Text Then
+                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁２・壁１", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Exit Sub
+                            End If
+                        Else
+                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁２・壁１", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Exit Sub
+                        End If
+                    End If
+                    If WorkStyle = 6 And WWorkLineK2 >= 0 Then
+                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s2.Checked = True Or Radio壁仕様2s2.Checked = True) Then
+                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s2.Checked = True Then
+                            If Text腰壁高.Text <> Text腰壁高s2.Text Or Text建具高.Text <> Text建具高s2.Text Then
+                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁２・壁３", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Exit Sub
+                            End If
+                        Else
+                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁２・壁３", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Exit Sub
+                        End If
                     End If
                     flg = 0
                     ' The main panel values go into the Kabe2Data record marked with column 19 =
@@ -416,16 +443,6 @@ Partial Public Class zokuseihensyu
 
                     ' In this branch WWorkLineK indexes Kabe1Data.
                     If WorkStyle = 6 And WWorkLineK >= 0 Then
-                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s.Checked = True Or Radio壁仕様2s.Checked = True) Then
-                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s.Checked = True Then
-                            If Text腰壁高.Text <> Text腰壁高s.Text Or Text建具高.Text <> Text建具高s.Text Then
-                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁２・壁１", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                Exit Sub
-                            End If
-                        Else
-                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁２・壁１", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Exit Sub
-                        End If
                         If MessageBox.Show("壁２と同じ位置の壁１仕様の内、次の内容を保存します。" + Chr(13) + "・耐力壁、準耐力壁、有開口壁" + Chr(13) + "・有開口壁の場合、建具高、腰壁高、開口部上下材仕様" + Chr(13) + Chr(13) + "よろしいですか？", "確認　壁２・壁１", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                             ' The first sub panel writes into wall 1 at WWorkLineK.
                             Kabe1Data(WWorkLineK, 7) = Combo壁パラＩＤs.Text
@@ -460,16 +477,6 @@ Partial Public Class zokuseihensyu
                     End If
                     ' In this branch WWorkLineK2 indexes Kabe3Data.
                     If WorkStyle = 6 And WWorkLineK2 >= 0 Then
-                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s2.Checked = True Or Radio壁仕様2s2.Checked = True) Then
-                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s2.Checked = True Then
-                            If Text腰壁高.Text <> Text腰壁高s2.Text Or Text建具高.Text <> Text建具高s2.Text Then
-                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁２・壁３", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                Exit Sub
-                            End If
-                        Else
-                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁２・壁３", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Exit Sub
-                        End If
                         If MessageBox.Show("壁２と同じ位置の壁３仕様の内、次の内容を保存します。" + Chr(13) + "・耐力壁、準耐力壁、有開口壁" + Chr(13) + "・有開口壁の場合、建具高、腰壁高、開口部上下材仕様" + Chr(13) + Chr(13) + "よろしいですか？", "確認　壁２・壁３", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                             ' The second sub panel writes into wall 3 at WWorkLineK2.
                             Kabe3Data(WWorkLineK2, 7) = Combo壁パラＩＤs2.Text
@@ -517,6 +524,30 @@ Partial Public Class zokuseihensyu
                     If Group壁サブ2.Enabled = True And Radio壁仕様3s2.Checked = True And (Text腰壁高s2.Text = "" Or Text建具高s2.Text = "") Then
                         MessageBox.Show("壁２の有開口壁ですが、" + Chr(13) + "開口部の寸法が、入力されていません。" + Chr(13) + Chr(13) + "中止します。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                         Exit Sub
+                    End If
+                    If WorkStyle = 6 And WWorkLineK >= 0 Then
+                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s.Checked = True Or Radio壁仕様2s.Checked = True) Then
+                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s.Checked = True Then
+                            If Text腰壁高.Text <> Text腰壁高s.Text Or Text建具高.Text <> Text建具高s.Text Then
+                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁３・壁１", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Exit Sub
+                            End If
+                        Else
+                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁３・壁１", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Exit Sub
+                        End If
+                    End If
+                    If WorkStyle = 6 And WWorkLineK2 >= 0 Then
+                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s2.Checked = True Or Radio壁仕様2s2.Checked = True) Then
+                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s2.Checked = True Then
+                            If Text腰壁高.Text <> Text腰壁高s2.Text Or Text建具高.Text <> Text建具高s2.Text Then
+                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁３・壁２", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Exit Sub
+                            End If
+                        Else
+                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁３・壁２", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Exit Sub
+                        End If
                     End If
                     flg = 0
                     ' The main panel values go into the Kabe3Data record marked with column 19 =
@@ -574,16 +605,6 @@ Partial Public Class zokuseihensyu
 
                     ' In this branch WWorkLineK indexes Kabe1Data.
                     If WorkStyle = 6 And WWorkLineK >= 0 Then
-                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s.Checked = True Or Radio壁仕様2s.Checked = True) Then
-                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s.Checked = True Then
-                            If Text腰壁高.Text <> Text腰壁高s.Text Or Text建具高.Text <> Text建具高s.Text Then
-                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁３・壁１", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                Exit Sub
-                            End If
-                        Else
-                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁３・壁１", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Exit Sub
-                        End If
                         If MessageBox.Show("壁３と同じ位置の壁１仕様の内、次の内容を保存します。" + Chr(13) + "・耐力壁、準耐力壁、有開口壁" + Chr(13) + "・有開口壁の場合、建具高、腰壁高、開口部上下材仕様" + Chr(13) + Chr(13) + "よろしいですか？", "確認　壁３・壁１", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                             ' The first sub panel writes into wall 1 at WWorkLineK.
                             Kabe1Data(WWorkLineK, 7) = Combo壁パラＩＤs.Text
@@ -618,16 +639,6 @@ Partial Public Class zokuseihensyu
                     End If
                     ' In this branch WWorkLineK2 indexes Kabe2Data.
                     If WorkStyle = 6 And WWorkLineK2 >= 0 Then
-                        If (Radio壁仕様1.Checked = True Or Radio壁仕様2.Checked = True) And (Radio壁仕様1s2.Checked = True Or Radio壁仕様2s2.Checked = True) Then
-                        ElseIf Radio壁仕様3.Checked = True And Radio壁仕様3s2.Checked = True Then
-                            If Text腰壁高.Text <> Text腰壁高s2.Text Or Text建具高.Text <> Text建具高s2.Text Then
-                                MessageBox.Show("同じ壁の位置で、同じ有開口壁ですが、" + Chr(13) + "開口部の数値が違っています。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁３・壁２", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                Exit Sub
-                            End If
-                        Else
-                            MessageBox.Show("同じ壁の位置で、" + Chr(13) + "耐力壁または準耐力壁と有開口壁は、混在できません。" + Chr(13) + "整理が必要です。" + Chr(13), "注意　壁３・壁２", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Exit Sub
-                        End If
                         If MessageBox.Show("壁３と同じ位置の壁２仕様の内、次の内容を保存します。" + Chr(13) + "・耐力壁、準耐力壁、有開口壁" + Chr(13) + "・有開口壁の場合、建具高、腰壁高、開口部上下材仕様" + Chr(13) + Chr(13) + "よろしいですか？", "確認　壁３・壁２", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                             ' The second sub panel writes into wall 2 at WWorkLineK2.
                             Kabe2Data(WWorkLineK2, 7) = Combo壁パラＩＤs2.Text
