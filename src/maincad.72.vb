@@ -96,8 +96,7 @@ Partial Public Class maincad
                     Kabe1Data(i, 7) = Combo有開口壁パラＩＤ.Text
                     ' Columns 10 and 11 take the frame size split at "*", as for beams and
                     ' columns.
-                    Kabe1Data(i, 10) = Microsoft.VisualBasic.Left(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") - 1)
-                    Kabe1Data(i, 11) = Microsoft.VisualBasic.Mid(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") + 1)
+                    作図寸法分割(Combo窓上下端材寸法.Text, Kabe1Data(i, 10), Kabe1Data(i, 11))
                     Kabe1Data(i, 12) = Combo窓上下端材パラＩＤ.Text
                     Kabe1Data(i, 13) = Combo窓上下端材両端接合パラＩＤ.Text
                 End If
@@ -124,8 +123,7 @@ Partial Public Class maincad
                         Kabe2Data(i, 9) = Val(Text窓小建具.Text)
                     End If
                     Kabe2Data(i, 7) = Combo有開口壁パラＩＤ.Text
-                    Kabe2Data(i, 10) = Microsoft.VisualBasic.Left(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") - 1)
-                    Kabe2Data(i, 11) = Microsoft.VisualBasic.Mid(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") + 1)
+                    作図寸法分割(Combo窓上下端材寸法.Text, Kabe2Data(i, 10), Kabe2Data(i, 11))
                     Kabe2Data(i, 12) = Combo窓上下端材パラＩＤ.Text
                     Kabe2Data(i, 13) = Combo窓上下端材両端接合パラＩＤ.Text
                 End If
@@ -152,8 +150,7 @@ Partial Public Class maincad
                         Kabe3Data(i, 9) = Val(Text窓小建具.Text)
                     End If
                     Kabe3Data(i, 7) = Combo有開口壁パラＩＤ.Text
-                    Kabe3Data(i, 10) = Microsoft.VisualBasic.Left(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") - 1)
-                    Kabe3Data(i, 11) = Microsoft.VisualBasic.Mid(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") + 1)
+                    作図寸法分割(Combo窓上下端材寸法.Text, Kabe3Data(i, 10), Kabe3Data(i, 11))
                     Kabe3Data(i, 12) = Combo窓上下端材パラＩＤ.Text
                     Kabe3Data(i, 13) = Combo窓上下端材両端接合パラＩＤ.Text
                 End If

@@ -147,8 +147,7 @@ Partial Public Class maincad
                         Kabe1Data(Kabe1Count, 9) = Val(Text窓大建具.Text)
                     End If
                     Kabe1Data(Kabe1Count, 7) = Combo有開口壁パラＩＤ.Text
-                    Kabe1Data(Kabe1Count, 10) = Microsoft.VisualBasic.Left(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") - 1)
-                    Kabe1Data(Kabe1Count, 11) = Microsoft.VisualBasic.Mid(Combo窓上下端材寸法.Text, InStr(Combo窓上下端材寸法.Text, "*") + 1)
+                    作図寸法分割(Combo窓上下端材寸法.Text, Kabe1Data(Kabe1Count, 10), Kabe1Data(Kabe1Count, 11))
                     Kabe1Data(Kabe1Count, 12) = Combo窓上下端材パラＩＤ.Text
                     Kabe1Data(Kabe1Count, 13) = Combo窓上下端材両端接合パラＩＤ.Text
                 End If

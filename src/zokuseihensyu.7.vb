@@ -142,9 +142,11 @@ Partial Public Class zokuseihensyu
         If Radio壁仕様3.Checked Then
             Group有開口壁仕様.Enabled = True
             ' The size text must have the form "width*height", so "105*120" gives 105 and 120.
-            ' With no "*", InStr returns 0 and Left gets a length of -1, which throws.
-            Text枠断面幅.Text = Strings.Left(maincad.Combo窓上下端材寸法.Text, InStr(maincad.Combo窓上下端材寸法.Text, "*") - 1)
-            Text枠断面高.Text = Mid(maincad.Combo窓上下端材寸法.Text, InStr(maincad.Combo窓上下端材寸法.Text, "*") + 1)
+            ' With no "*", both are left as they are, empty after the Else branch below.
+            If InStr(maincad.Combo窓上下端材寸法.Text, "*") > 0 Then
+                Text枠断面幅.Text = Strings.Left(maincad.Combo窓上下端材寸法.Text, InStr(maincad.Combo窓上下端材寸法.Text, "*") - 1)
+                Text枠断面高.Text = Mid(maincad.Combo窓上下端材寸法.Text, InStr(maincad.Combo窓上下端材寸法.Text, "*") + 1)
+            End If
             Combo窓上下端材パラＩＤ.Text = maincad.Combo窓上下端材パラＩＤ.Text
             Combo窓上下端材両端接合パラＩＤ.Text = maincad.Combo窓上下端材両端接合パラＩＤ.Text
         Else
