@@ -10,6 +10,7 @@ Partial Public Class zokuseihensyu
         Dim nowten(2) As Integer 'int型の指示座標１と２
         Dim br2 As New Pen(ColorTranslator.FromOle(RGB(255, 255, 255)))
 
+        If gZO IsNot Nothing Then gZO.Dispose()
         gZO = maincad.main_bord.CreateGraphics()
         wZO = maincad.main_bord.Width
         hZO = maincad.main_bord.Height
@@ -99,6 +100,7 @@ Partial Public Class zokuseihensyu
         TextＹ方向増減.Text = "0.0"
         Text斜め軸増減.Text = "0.0"
 
+        br2.Dispose()
         br2 = New Pen(ColorTranslator.FromOle(RGB(0, 0, 255)))
         ' Parsed again from the rounded text, so "17.5" marks at 17. If Kijunten is outside 0 to
         ' 8, the fields keep their old values and the mark returns to the old point.
@@ -110,6 +112,7 @@ Partial Public Class zokuseihensyu
         If KaitenChk = False Then
             gZO.DrawEllipse(br2, nowten(1) - 50, nowten(2) - 50, 100, 100)
         End If
+        br2.Dispose()
     End Sub
 
 
