@@ -104,9 +104,9 @@ Public Class zokuseihensyu1
                 maincad.Button部材初期値.Enabled = True
             End If
 
-            ' The close position is saved in KoFormSettei(4, *).
-            KoFormSettei(4, 0) = Me.Left
-            KoFormSettei(4, 1) = Me.Top
+            ' The close position is saved in KoFormSettei(7, *).
+            KoFormSettei(7, 0) = Me.Left
+            KoFormSettei(7, 1) = Me.Top
             Application.DoEvents()
 
             maincad.Panel入力状態.Enabled = True
