@@ -1,4 +1,4 @@
-' Jobs of the board (issue 12): storey switch, zoom and pan, snap and grid, storey display, the 表示 menu, and １つ戻る.
+' Jobs of the board: storey switch, zoom and pan, snap and grid, storey display, the 表示 menu, and １つ戻る.
 Imports System.Drawing
 
 Public Class BoardTests

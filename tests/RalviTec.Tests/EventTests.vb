@@ -1,4 +1,4 @@
-' Events joined by issue 8: maincad's input boxes and 表示座標範囲外ＤＡＴＡ削除, and the attribute dialog zokuseihensyu.
+' Events the program joins: maincad's input boxes and 表示座標範囲外ＤＡＴＡ削除, and the attribute dialog zokuseihensyu.
 Imports System.Reflection
 
 Public Class EventTests

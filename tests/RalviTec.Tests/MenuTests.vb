@@ -1,4 +1,4 @@
-' Jobs of the 編集 menu (issue 12): the ○○全削除 items, 水平構面自動作成, 柱接合部パラメータＩＤ変更, 表示座標範囲線削除.
+' Jobs of the 編集 menu: the ○○全削除 items, 水平構面自動作成, 柱接合部パラメータＩＤ変更, 表示座標範囲線削除.
 Imports System.Reflection
 
 Public Class MenuTests

@@ -1,4 +1,4 @@
-' The typed-offset panel (Panel属性移動) after an area drag in 移動 / 複写 (issue 12, job 10): the Ｘ/Ｙ offset moves or copies the
+' The typed-offset panel (Panel属性移動) after an area drag in 移動 / 複写: the Ｘ/Ｙ offset moves or copies the
 ' columns selected, by 設定 or by Enter in a box.
 Imports System.Reflection
 
