@@ -824,9 +824,10 @@ setdone1:
             ' Anything else is refused with an error message.
             If LCase(Microsoft.VisualBasic.Right(KanrenFileName, 4)) = "tkcn" Then
                 YomikomiFileName = KanrenFileName
-                ' Up to 11 leading folders are stripped. A path with more than 11 backslashes
-                ' falls through to the warning and is not loaded. For example, "C:\a\b\x.tkcn" is
-                ' cleared after three passes and jumps on the fourth.
+                ' Up to 10 leading folders are stripped, the limit the open and save dialogs keep.
+                ' A path with 11 or more backslashes falls through to the warning and is not
+                ' loaded. For example, "C:\a\b\x.tkcn" is cleared after three passes and jumps on
+                ' the fourth.
                 For i = 1 To 11
                     If InStr(YomikomiFileName, "\") > 0 Then
                         f = InStr(YomikomiFileName, "\")
