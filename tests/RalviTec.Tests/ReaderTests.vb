@@ -78,6 +78,22 @@ Public Class ReaderTests
     End Sub
 
     <Fact>
+    Public Sub Overlapping_walls_of_a_check_file_are_tidied_without_losing_any_part_of_them()
+        Dim m = StartMain()
+        Drop(m, CheckFile("overlap.kkbn",
+            New Object() {4, 910, 0, 1820, 0, 1, "2"}, New Object() {4, 0, 0, 3640, 0, 1, "2"},
+            New Object() {4, 0, 1820, 1820, 1820, 1, "2"}, New Object() {4, 910, 1820, 2730, 1820, 1, "2"},
+            New Object() {4, 0, 3640, 1820, 4550, 1, "2"}, New Object() {4, 0, 3640, 1820, 4550, 1, "2"},
+            New Object() {4, 5000, 0, 5455, 1820, 1, "2"}, New Object() {4, 5455, 1820, 5000, 0, 1, "2"}))
+        ' The short wall inside the long one goes, the overlapping one keeps its part beyond the
+        ' other, and of the two same slanted walls (the steep pair stored end to end) one stays.
+        Assert.Equal(5, Module1.Kabe1Count)
+        Dim ends = Enumerable.Range(0, 5).Select(Function(r) String.Join(",", {1, 2, 4, 5}.Select(Function(c) CInt(Module1.Kabe1Data(r, c)))))
+        Assert.Equal({"0,0,3640,0", "0,1820,1820,1820", "1820,1820,2730,1820", "0,3640,1820,4550", "5000,0,5455,1820"}, ends)
+        CloseMain()
+    End Sub
+
+    <Fact>
     Public Sub A_ta3w_seismic_check_file_is_read_from_the_history_and_by_drag_and_drop()
         Dim m = StartMain()
         Dim file = CheckFile("house.ta3w", House)
