@@ -260,11 +260,9 @@ KabeChk:
                     End If
                 End If
             Next
-
-            ' Modes 0, 13 and 11 skip the floor groups. This test sits inside the OukaZaiCount
-            ' check, so when there are no OukaZai elements the floors are searched in every mode.
-            If WorkSentakuSyile = 0 Or WorkSentakuSyile = 13 Or WorkSentakuSyile = 11 Then GoTo ChkEndTen
         End If
+        ' Modes 0, 13 and 11 skip the floor groups.
+        If WorkSentakuSyile = 0 Or WorkSentakuSyile = 13 Or WorkSentakuSyile = 11 Then GoTo ChkEndTen
 
 YukaChk:
         If YukaCount <> 0 Then

@@ -178,6 +178,12 @@ Public Class DrawTests
         Use(m.ToolStrip戻る)
         Assert.Equal(0, Module1.Yuka2Count)
         Assert.Equal(2, Module1.YukaCount)
+
+        ' With the end-point snap and no beams, a floor begun by another floor's corner does not start on it.
+        Use(m.ToolStrip１階, m.RadioButton床１入力)
+        BoardTests.Press(m, Keys.F3)
+        Line(m, 1750, 1750, 2730, 2730)
+        Assert.InRange(CDbl(Module1.YukaData(2, 1)), 1700.0, 1800.0)
         CloseMain()
     End Sub
 
