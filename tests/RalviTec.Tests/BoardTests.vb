@@ -218,6 +218,25 @@ Public Class BoardTests
     End Sub
 
     <Fact>
+    Public Sub A_type_3_brace_marker_is_as_narrow_on_a_shallow_brace_as_on_the_others()
+        Dim m = MainOnStorey(1)
+        Answering(Sub() m.RadioButton筋違い.Checked = True)
+        PutRow(Module1.SujikaiData, 0, 1, 0, 0, 3640, 1820)
+        Module1.SujikaiData(0, 8) = 3
+        Module1.SujikaiCount = 1
+        Answering(Sub() m.ToolStrip再表示.PerformClick())
+        ' Points 300 before the middle (1820, 910) of the brace, 100 and 400 across it.
+        Dim along = New Double() {0.8944, 0.4472}
+        Dim gray = Function(across As Double)
+                       Dim p = Pix(m, 1820 - 300 * along(0) - across * along(1), 910 - 300 * along(1) + across * along(0))
+                       Return CType(m.main_bord.Image, Bitmap).GetPixel(p.X, p.Y).ToArgb() = Color.FromArgb(185, 0, 0).ToArgb()
+                   End Function
+        Assert.True(gray(100))
+        Assert.False(gray(400))
+        CloseMain()
+    End Sub
+
+    <Fact>
     Public Sub Undo_by_menu_toolbar_and_Esc_takes_back_the_last_beams_drawn()
         Dim m = MainOnStorey(2)
         PutRow(Module1.OukaZaiData, 0, 2, 0, 0, 3640, 0, "101  E75")
