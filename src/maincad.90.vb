@@ -93,8 +93,8 @@ Partial Public Class maincad
                 表示ToolStripMenuItem.Enabled = False
                 環境設定ToolStripMenuItem.Enabled = False
                 ヘルプToolStripMenuItem.Enabled = False
-                ' The UI stays disabled while the file is opened. It is re-enabled after loading
-                ' and on the cancel paths of the lock dialogs below.
+                ' The UI stays disabled while the file is opened. It is re-enabled after loading,
+                ' on the cancel paths of the lock dialogs below and after refusing a file type.
                 GroupBox1.Enabled = False
                 GroupBox2.Enabled = False
                 ToolStrip1.Enabled = False
@@ -291,6 +291,17 @@ Partial Public Class maincad
                     Else
                         MessageBox.Show("読込可能なファイルではありません。", _
                                         "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        ファイルToolStripMenuItem.Enabled = True
+                        読込履歴ToolStripMenuItem.Enabled = True
+                        編集ToolStripMenuItem.Enabled = True
+                        表示ToolStripMenuItem.Enabled = True
+                        環境設定ToolStripMenuItem.Enabled = True
+                        ヘルプToolStripMenuItem.Enabled = True
+                        GroupBox1.Enabled = True
+                        GroupBox2.Enabled = True
+                        ToolStrip1.Enabled = True
+                        main_bord.Enabled = True
+                        TabControl1.Enabled = True
                         Exit Sub
                     End If
 

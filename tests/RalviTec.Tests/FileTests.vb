@@ -252,6 +252,13 @@ Public Class FileTests
                 Assert.Equal({other, path}, Module1.KOJIFOLDA.Take(Module1.KOJIFOLDACount).ToArray())
                 Assert.Equal(other, m.読込履歴01ToolStripMenuItem.Text)
 
+                ' An entry that is no project is refused, and the window stays usable.
+                IO.File.WriteAllText(d & "\メモ.txt", "")
+                Module1.KOJIFOLDA(1) = d & "\メモ.txt"
+                Answering(Sub() click(m.読込履歴02ToolStripMenuItem, MouseButtons.Left))
+                Assert.True(Saw("読込可能なファイルではありません"))
+                Assert.True(m.ファイルToolStripMenuItem.Enabled And m.ToolStrip1.Enabled And m.TabControl1.Enabled)
+
                 Answering(Sub() click(m.読込履歴02ToolStripMenuItem, MouseButtons.Right))
                 Assert.True(Saw("選択読込履歴を削除します"))
                 Assert.Equal(1, Module1.KOJIFOLDACount)
