@@ -184,7 +184,7 @@ Partial Public Class maincad
                         End If
                     End If
                 Next
-                ' Reached only when no j matched, so row i is left unchanged.
+                ' Reached when no j blanked row i. A partial overlap may have cut it back.
                 GoTo naitsugi
 tuginakushite:
                 For j = 0 To 29
