@@ -227,12 +227,12 @@ Public Class BoardTests
         Answering(Sub() m.ToolStrip再表示.PerformClick())
         ' Points 300 before the middle (1820, 910) of the brace, 100 and 400 across it.
         Dim along = New Double() {0.8944, 0.4472}
-        Dim gray = Function(across As Double)
+        Dim drawn = Function(across As Double)
                        Dim p = Pix(m, 1820 - 300 * along(0) - across * along(1), 910 - 300 * along(1) + across * along(0))
                        Return CType(m.main_bord.Image, Bitmap).GetPixel(p.X, p.Y).ToArgb() = Color.FromArgb(185, 0, 0).ToArgb()
                    End Function
-        Assert.True(gray(100))
-        Assert.False(gray(400))
+        Assert.True(drawn(100))
+        Assert.False(drawn(400))
         CloseMain()
     End Sub
 
